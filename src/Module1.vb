@@ -41,7 +41,7 @@ Module Module1
         ' A stored password, decrypted here, replaces any password already in noteBookPassword;
         ' with none stored, the current one is kept.
         If encKeyOld <> "" Then
-            noteBookPassword = Devv.Core.Crypto.Cipher.AESDecrypt(encKeyOld, "ENCRYPTION_KEY_PLACEHOLDER")
+            noteBookPassword = Devv.Core.Crypto.Cipher.AESDecrypt(encKeyOld, "notespassword")
         End If
 
         content = ""
@@ -125,7 +125,7 @@ Module Module1
                 backupTime = Now()
                 ' Date parts are not zero-padded, so month 1 day 12 and month 11 day 2 both give
                 ' 112 after the year. With notify False only a failure shows a message.
-                createBackup(Preferences.autoBackupPath.Text & "\" & noteBookTitle & "_backup_" & backupTime.Year & backupTime.Month & backupTime.Day & "_" & backupTime.Hour & backupTime.Minute & ".zip", False)
+                createBackup(Preferences.autoBackupPath.Text & IO.Path.DirectorySeparatorChar & noteBookTitle & "_backup_" & backupTime.Year & backupTime.Month & backupTime.Day & "_" & backupTime.Hour & backupTime.Minute & ".zip", False)
             End If
             If IsNothing(notebookSettings) = False Then
                 ' Collapsing first means only folders recorded in the saved folderState reopen. A
@@ -290,7 +290,7 @@ Module Module1
         ' LoadDir re-adds the folder icons on every rebuild, so the list is emptied first to start
         ' from the icons now on disk.
         notesmanager.treeIcons.Images.Clear()
-        rootImage = Image.FromFile(notesmanager.apppath & "\resources\book.ico")
+        rootImage = Image.FromFile(notesmanager.apppath & IO.Path.DirectorySeparatorChar & "resources" & IO.Path.DirectorySeparatorChar & "book.ico")
         notesmanager.treeIcons.Images.Add("folderroot", rootImage)
         notesmanager.TreeViewNotes.Nodes.Clear()
         If Directory.Exists(notebookPath) Then
@@ -344,7 +344,7 @@ Module Module1
         ' nothing.
         If Node.Nodes.Count = 0 Then
             For Each mydir In My.Computer.FileSystem.GetDirectories(DirPath)
-                slashPos = mydir.LastIndexOf("\")
+                slashPos = mydir.LastIndexOf(IO.Path.DirectorySeparatorChar)
                 noteCount = 0
 
                 noteCount = Directory.GetFiles(mydir, "*.anf").Length
@@ -364,9 +364,9 @@ Module Module1
                 Node.LastNode.ImageIndex = 0
                 'if there is an icon in the folder should we use that as the icon for the node?
 
-                If File.Exists(mydir & "\notesfolder.ico") Then
+                If File.Exists(mydir & IO.Path.DirectorySeparatorChar & "notesfolder.ico") Then
                     'add the icon to the treeview as an imageindex on the imagelist object
-                    nimg = Image.FromFile(mydir & "\notesfolder.ico")
+                    nimg = Image.FromFile(mydir & IO.Path.DirectorySeparatorChar & "notesfolder.ico")
                     ' The image key uses the folder name, not its path.
                     notesmanager.treeIcons.Images.Add("folder-" & NodeName, nimg)
                     Node.LastNode.SelectedImageKey = "folder-" & NodeName
@@ -1015,7 +1015,7 @@ Module Module1
         'set note folderIcon
 
         noteFolder = notebookPath
-        noteIcon = noteFolder & "\notesfolder.ico"
+        noteIcon = noteFolder & IO.Path.DirectorySeparatorChar & "notesfolder.ico"
         If File.Exists(noteIcon) = True Then
             ' Resetting the attributes clears ReadOnly, which would make File.Delete fail; Hidden
             ' alone does not block it.
@@ -1044,16 +1044,16 @@ Module Module1
 
         fTarget = "notesfolder.ico"
         'need a target file in folder to call it
-        If File.Exists(noteFolder + "\notesfolder.ico") = True Then
-            File.Delete(noteFolder + "\notesfolder.ico")
+        If File.Exists(noteFolder + IO.Path.DirectorySeparatorChar & "notesfolder.ico") = True Then
+            File.Delete(noteFolder + IO.Path.DirectorySeparatorChar & "notesfolder.ico")
             fTarget = "notesfolder.ico"
         End If
 
-        fSource = notesmanager.apppath & "\resources\" & fname 'path of icon in this app dir
-        FileIO.FileSystem.CopyFile(fSource, noteFolder & "\" & fTarget, True)
+        fSource = notesmanager.apppath & IO.Path.DirectorySeparatorChar & "resources" & IO.Path.DirectorySeparatorChar & fname 'path of icon in this app dir
+        FileIO.FileSystem.CopyFile(fSource, noteFolder & IO.Path.DirectorySeparatorChar & fTarget, True)
         Dim att As FileAttributes = FileAttributes.Hidden
 
-        Dim iconFile As String = noteFolder & "\" & fTarget ' name of file which should be hidden
+        Dim iconFile As String = noteFolder & IO.Path.DirectorySeparatorChar & fTarget ' name of file which should be hidden
 
         File.SetAttributes(iconFile, att)
 
@@ -1079,16 +1079,16 @@ Module Module1
 
         fTarget = "notesfolder.ico"
         'need a target file in folder to call it
-        If File.Exists(noteFolder + "\notesfolder.ico") = True Then
-            File.Delete(noteFolder + "\notesfolder.ico")
+        If File.Exists(noteFolder + IO.Path.DirectorySeparatorChar & "notesfolder.ico") = True Then
+            File.Delete(noteFolder + IO.Path.DirectorySeparatorChar & "notesfolder.ico")
             fTarget = "notesfolder.ico"
         End If
 
         fSource = fname
-        FileIO.FileSystem.CopyFile(fSource, noteFolder & "\" & fTarget, True)
+        FileIO.FileSystem.CopyFile(fSource, noteFolder & IO.Path.DirectorySeparatorChar & fTarget, True)
         Dim att As FileAttributes = FileAttributes.Hidden
 
-        Dim iconFile As String = noteFolder & "\" & fTarget ' name of file which should be hidden
+        Dim iconFile As String = noteFolder & IO.Path.DirectorySeparatorChar & fTarget ' name of file which should be hidden
 
         File.SetAttributes(iconFile, att)
 
@@ -1274,8 +1274,8 @@ Module Module1
             ' A minimised window reports -32000 for its position, which would restore off-screen.
             Exit Sub
         End If
-        notesmanager.DotNetBarManager1.SaveDefinition(notesmanager.appDataPath & "\ui_layout.dnb")
-        file2 = New System.IO.StreamWriter(notesmanager.appDataPath & "\ui_layout.cfg")
+        notesmanager.DotNetBarManager1.SaveDefinition(notesmanager.appDataPath & IO.Path.DirectorySeparatorChar & "ui_layout.dnb")
+        file2 = New System.IO.StreamWriter(notesmanager.appDataPath & IO.Path.DirectorySeparatorChar & "ui_layout.cfg")
         file2.WriteLine(notesmanager.Left)
         file2.WriteLine(notesmanager.Top)
         file2.WriteLine(notesmanager.Width)
@@ -1300,7 +1300,7 @@ Module Module1
                 ' The second argument files the folder's contents under the folder's own name,
                 ' taken from the last backslash on, instead of under its full path.
                 ' restoreBackupFile extracts into the parent folder and relies on this layout.
-                zip.AddDirectory(notebookPath, notebookPath.Substring(notebookPath.LastIndexOf("\")))
+                zip.AddDirectory(notebookPath, notebookPath.Substring(notebookPath.LastIndexOf(IO.Path.DirectorySeparatorChar)))
                 zip.Password = noteBookPassword
                 ' An empty directory path puts the book file at the archive root, where
                 ' restoreBackupFile looks for it by bare file name.
@@ -1340,7 +1340,7 @@ Module Module1
                 Dim bookFileIsCorrect As Boolean = False
                 For Each e In zip
                     'check current book file exists in this backup for restoration, if it does not, adnd return
-                    If e.FileName = noteBookFullPath.Substring(noteBookFullPath.LastIndexOf("\") + 1) Then
+                    If e.FileName = noteBookFullPath.Substring(noteBookFullPath.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1) Then
                         bookFileIsCorrect = True
                     End If
                 Next
@@ -1355,7 +1355,7 @@ Module Module1
                 ' the archive root. Extracting into the folder's parent therefore puts the folder
                 ' back at notebookPath with the book file beside it. This matches noteBookFullPath
                 ' only when the book file sits in that same parent folder.
-                zip.ExtractAll(notebookPath.Substring(0, notebookPath.LastIndexOf("\")), Ionic.Zip.ExtractExistingFileAction.OverwriteSilently)
+                zip.ExtractAll(notebookPath.Substring(0, notebookPath.LastIndexOf(IO.Path.DirectorySeparatorChar)), Ionic.Zip.ExtractExistingFileAction.OverwriteSilently)
 
             End Using
             ' The password is adopted only after extraction succeeds, and loadNotebook then
@@ -1429,11 +1429,11 @@ Module Module1
         res = notesmanager.OpenFileDialog2.ShowDialog
         If res = Windows.Forms.DialogResult.OK Then
             Dim fPath As String = notesmanager.OpenFileDialog2.FileName
-            Dim fname As String = fPath.Substring(fPath.LastIndexOf("\") + 1)
+            Dim fname As String = fPath.Substring(fPath.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
             'also SET the filename to include note name notename - attachmentname.extension
             fname = noteName & "-" & fname
 
-            File.Copy(fPath, notePath & "\" & fname, True)
+            File.Copy(fPath, notePath & IO.Path.DirectorySeparatorChar & fname, True)
 
             'if file saved into folder path then add entry to coombo box on note control
             updateAttachedFiles()
@@ -1485,7 +1485,7 @@ Module Module1
 
                 ' The list shows the file name with the note prefix removed; Tag keeps the full
                 ' path.
-                Dim lvw As ListViewItem = ctl.attachedFiles.Items.Add(fName.Substring(fName.LastIndexOf("\") + 1).Replace(noteName & "-", ""))
+                Dim lvw As ListViewItem = ctl.attachedFiles.Items.Add(fName.Substring(fName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1).Replace(noteName & "-", ""))
                 lvw.Tag = fName
                 Try
                     ' The icon key is the extension plus .png, e.g. "pdf.png" in fileTypes.
@@ -1519,7 +1519,7 @@ Module Module1
             For Each fName As String In Directory.GetFiles(notePath, noteName & "-*")
                 ftype = fName.Substring(fName.LastIndexOf(".") + 1)
 
-                Dim lvw As ListViewItem = ctl3.attachedFiles.Items.Add(fName.Substring(fName.LastIndexOf("\") + 1).Replace(noteName & "-", ""))
+                Dim lvw As ListViewItem = ctl3.attachedFiles.Items.Add(fName.Substring(fName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1).Replace(noteName & "-", ""))
                 lvw.Tag = fName
                 'check the imagekey exists 
                 Try
@@ -1556,7 +1556,7 @@ Module Module1
             For Each fName As String In Directory.GetFiles(notePath, noteName & "-*")
                 ftype = fName.Substring(fName.LastIndexOf(".") + 1)
 
-                Dim lvw As ListViewItem = ctl2.attachedFiles.Items.Add(fName.Substring(fName.LastIndexOf("\") + 1).Replace(noteName & "-", ""))
+                Dim lvw As ListViewItem = ctl2.attachedFiles.Items.Add(fName.Substring(fName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1).Replace(noteName & "-", ""))
                 lvw.Tag = fName
                 Try
                     lvw.ImageKey = ftype & ".png"

@@ -4,7 +4,7 @@ Public Class NameTheNote
         tempNoteTitle = Me.noteTitle.Text
         ' On a clash the dialog stays open and appends " (new)", so "Plan" becomes "Plan (new)",
         ' which the next OK checks again.
-        If FileIO.FileSystem.FileExists(tempNotePath & "\" & tempNoteTitle & tempNoteType) Then
+        If FileIO.FileSystem.FileExists(tempNotePath & IO.Path.DirectorySeparatorChar & tempNoteTitle & tempNoteType) Then
             MsgBox("A note with this title already exists in the selected folder.")
             Me.noteTitle.Text = Me.noteTitle.Text & " (new)"
         Else

@@ -13,8 +13,8 @@ Public Class RenameFolder
         thisLocation = notesmanager.TreeViewNotes.SelectedNode.Tag
         ' Parent of the selected folder, e.g. "C:\Notes\Work" gives "C:\Notes", so the renamed
         ' folder keeps the same parent.
-        Dim currentPath As String = thisLocation.Substring(0, thisLocation.LastIndexOf("\"))
-        Dim newPath As String = currentPath & "\" & newFoldername.Text
+        Dim currentPath As String = thisLocation.Substring(0, thisLocation.LastIndexOf(IO.Path.DirectorySeparatorChar))
+        Dim newPath As String = currentPath & IO.Path.DirectorySeparatorChar & newFoldername.Text
 
         If System.IO.Directory.Exists(newPath) Then
             MessageBox.Show("A folder already exists with this name.")

@@ -51,7 +51,7 @@ Public Class SearchNotes
                     ' This keeps the text between the last backslash and the last dot. For
                     ' example, "C:\Notes\Work\plan.anf" gives "plan".
                     Dim fileName As String = fileFullpath.Substring(0, fileFullpath.LastIndexOf("."))
-                    fileName = fileName.Substring(fileName.LastIndexOf("\") + 1)
+                    fileName = fileName.Substring(fileName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
                     'file date last modified
 
                     Dim fileDateCreated As String = IO.File.GetLastWriteTime(fileFullpath).Day.ToString() + " " & _
@@ -82,7 +82,7 @@ Public Class SearchNotes
                 With notesmanager.searchList
 
                     Dim fileName As String = fileFullpath.Substring(0, fileFullpath.LastIndexOf("."))
-                    fileName = fileName.Substring(fileName.LastIndexOf("\") + 1)
+                    fileName = fileName.Substring(fileName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
                     'file date last modified
 
                     Dim fileDateCreated As String = IO.File.GetLastWriteTime(fileFullpath).Day.ToString() + " " & _
@@ -110,7 +110,7 @@ Public Class SearchNotes
                 With notesmanager.searchList
 
                     Dim fileName As String = fileFullpath.Substring(0, fileFullpath.LastIndexOf("."))
-                    fileName = fileName.Substring(fileName.LastIndexOf("\") + 1)
+                    fileName = fileName.Substring(fileName.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
                     'file date last modified
 
                     Dim fileDateCreated As String = IO.File.GetLastWriteTime(fileFullpath).Day.ToString() + " " & _

@@ -9,7 +9,7 @@ Public Class copyNote
 
         treeIcons.Images.Clear()
         Dim rootImage As Drawing.Image
-        rootImage = Drawing.Image.FromFile(notesmanager.apppath & "\resources\book.ico")
+        rootImage = Drawing.Image.FromFile(notesmanager.apppath & IO.Path.DirectorySeparatorChar & "resources" & IO.Path.DirectorySeparatorChar & "book.ico")
         treeIcons.Images.Add("folderroot", rootImage)
 
         Dim TreeviewNode As TreeNode
@@ -44,7 +44,7 @@ Public Class copyNote
         ' Only nodes with no children are filled, so a node is never listed twice.
         If Node.Nodes.Count = 0 Then
             For Each chkDirPath In My.Computer.FileSystem.GetDirectories(DirPath)
-                dirLength = chkDirPath.LastIndexOf("\")
+                dirLength = chkDirPath.LastIndexOf(IO.Path.DirectorySeparatorChar)
 
                 ' The number of .anf notes directly in the folder is shown in brackets, for
                 ' example "Work (3)". A folder with no notes shows just its name.
@@ -67,9 +67,9 @@ Public Class copyNote
                 Dim img As Drawing.Image
 
                 ' A folder can supply its own icon. Otherwise it uses the shared root image.
-                If File.Exists(chkDirPath & "\notesfolder.ico") = True Then
+                If File.Exists(chkDirPath & IO.Path.DirectorySeparatorChar & "notesfolder.ico") = True Then
 
-                    img = Drawing.Image.FromFile(chkDirPath & "\notesfolder.ico")
+                    img = Drawing.Image.FromFile(chkDirPath & IO.Path.DirectorySeparatorChar & "notesfolder.ico")
 
                     treeIcons.Images.Add("folder-" & x, img)
                     Node.LastNode.SelectedImageKey = "folder-" & x
@@ -110,18 +110,18 @@ Public Class copyNote
             ' Prevent empty lines being stuck on the end of the list of items being moved 
             ' from being copied.
             If itm <> "" Then
-                justName = itm.Substring(itm.LastIndexOf("\") + 1)
-                justPath = itm.Substring(0, itm.LastIndexOf("\"))
+                justName = itm.Substring(itm.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
+                justPath = itm.Substring(0, itm.LastIndexOf(IO.Path.DirectorySeparatorChar))
 
                 ' Check to see whether the destination location already contains a note of the same name as we are
                 ' trying to copy.
                 ' If an exact match of the name and location exists then skip it and count it.
-                If File.Exists(newLocation & "\" & justName) = True Then
+                If File.Exists(newLocation & IO.Path.DirectorySeparatorChar & justName) = True Then
                     errCount = errCount + 1
                 Else
                     ' The copy is only made after the check above finds no file of that name, so
                     ' nothing is overwritten.
-                    File.Copy(itm, newLocation & "\" & justName)
+                    File.Copy(itm, newLocation & IO.Path.DirectorySeparatorChar & justName)
                     ' We have added a note so we need to update the number in the treeview display
                     createNoteBookTree()
                 End If

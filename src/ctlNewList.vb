@@ -17,7 +17,7 @@ Public Class ctlNewList
 		Dim entryContent As String = ""
         ' The file name is the SimpleCrypt form of the title with ".anl". Decryption runs only
         ' when the notebook has a password.
-        entryContent = readFileContent(noteFilePath & "\" & SimpleCrypt(noteFile) & ".anl", noteBookPassword)
+        entryContent = readFileContent(noteFilePath & IO.Path.DirectorySeparatorChar & SimpleCrypt(noteFile) & ".anl", noteBookPassword)
         If noteBookPassword <> "" Then
             entryContent = Cipher.AESDecrypt(entryContent, noteBookPassword)
         End If
@@ -30,7 +30,7 @@ Public Class ctlNewList
 		preferenceSplit = Split(entryContent, "############PREFS############" & vbCrLf)
 		entryContent = preferenceSplit(0)
 
-		noteDateTime = IO.File.GetLastWriteTime(noteFilePath & "\" & SimpleCrypt(noteFile) & ".anl")
+		noteDateTime = IO.File.GetLastWriteTime(noteFilePath & IO.Path.DirectorySeparatorChar & SimpleCrypt(noteFile) & ".anl")
 
 		tempPanel = taskList.PrimaryGrid
 		tempPanel.Columns.Clear()
@@ -182,8 +182,8 @@ Public Class ctlNewList
 			' A changed title renames the existing file. If the target name is taken, the title
 			' reverts and nothing is written.
 			If noteFile <> TextBox1.Text Then
-				If FileIO.FileSystem.FileExists(noteFilePath & "\" & SimpleCrypt(TextBox1.Text) & ".anl") = False Then
-					FileIO.FileSystem.RenameFile(noteFilePath & "\" & SimpleCrypt(noteFile) & ".anl", SimpleCrypt(TextBox1.Text) & ".anl")
+				If FileIO.FileSystem.FileExists(noteFilePath & IO.Path.DirectorySeparatorChar & SimpleCrypt(TextBox1.Text) & ".anl") = False Then
+					FileIO.FileSystem.RenameFile(noteFilePath & IO.Path.DirectorySeparatorChar & SimpleCrypt(noteFile) & ".anl", SimpleCrypt(TextBox1.Text) & ".anl")
 					noteFile = TextBox1.Text
 				Else
 					MsgBox("Rename failed. A note with that name already exists")
@@ -236,12 +236,12 @@ Public Class ctlNewList
 		If noteBookPassword <> "" Then
 			entryContent = Cipher.AESEncrypt(entryContent, noteBookPassword)
 		End If
-		writeFileContent(noteFilePath & "\" & SimpleCrypt(TextBox1.Text) & ".anl", entryContent)
+		writeFileContent(noteFilePath & IO.Path.DirectorySeparatorChar & SimpleCrypt(TextBox1.Text) & ".anl", entryContent)
 
 
 		' Recording our own write time keeps changeWatch from treating this save as an outside
 		' change.
-		noteDateTime = IO.File.GetLastWriteTime(noteFilePath & "\" & SimpleCrypt(TextBox1.Text) & ".anl")
+		noteDateTime = IO.File.GetLastWriteTime(noteFilePath & IO.Path.DirectorySeparatorChar & SimpleCrypt(TextBox1.Text) & ".anl")
 
 		updateNoteTree(noteFilePath)
 		createTilesView(noteFilePath)
@@ -373,7 +373,7 @@ Public Class ctlNewList
 		If noteFile <> Me.TextBox1.Text Then
 			' Any path that reaches here sets saveable to True, so leaving the title box always
 			' ends in a save attempt.
-			If FileIO.FileSystem.FileExists(noteFilePath & "\" & Me.TextBox1.Text & ".ant") = True Then
+			If FileIO.FileSystem.FileExists(noteFilePath & IO.Path.DirectorySeparatorChar & Me.TextBox1.Text & ".ant") = True Then
 				MsgBox("A task list with this title already exists")
 				Me.TextBox1.Text = Me.TextBox1.Text & " (new)"
 				saveable = True
@@ -438,7 +438,7 @@ Public Class ctlNewList
 	''' </summary>
 	Private Sub changeWatch_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles changeWatch.Tick
 		If noteFile <> "" Then
-			Dim newDateTime As DateTime = IO.File.GetLastWriteTime(noteFilePath & "\" & SimpleCrypt(noteFile) & ".anl")
+			Dim newDateTime As DateTime = IO.File.GetLastWriteTime(noteFilePath & IO.Path.DirectorySeparatorChar & SimpleCrypt(noteFile) & ".anl")
 			If newDateTime <> noteDateTime Then
 				' The timer is paused while the message box is open so further ticks do not stack
 				' prompts.

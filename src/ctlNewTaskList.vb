@@ -41,7 +41,7 @@ Public Class ctlNewTaskList
     ''' </summary>
     Public Function loadNote()
 
-        If FileInUse(noteFilePath + "\" + SimpleCrypt(noteFile) + ".ant") = True Then
+        If FileInUse(noteFilePath + IO.Path.DirectorySeparatorChar + SimpleCrypt(noteFile) + ".ant") = True Then
             MessageBox.Show("File is currently in use. Please try again.")
             Return False
         End If
@@ -57,7 +57,7 @@ Public Class ctlNewTaskList
         Dim progress As Integer
         Dim noteContent As String = ""
 
-        noteContent = readFileContent(noteFilePath + "\" + SimpleCrypt(noteFile) + ".ant", noteBookPassword)
+        noteContent = readFileContent(noteFilePath + IO.Path.DirectorySeparatorChar + SimpleCrypt(noteFile) + ".ant", noteBookPassword)
 
         If noteBookPassword <> "" Then
             noteContent = Devv.Core.Crypto.Cipher.AESDecrypt(noteContent, noteBookPassword)
@@ -69,7 +69,7 @@ Public Class ctlNewTaskList
         prefArr = Split(noteContent, "############PREFS############" + Chr(13) + Chr(10))
         noteContent = prefArr(0)
 
-        noteDateTime = IO.File.GetLastWriteTime(noteFilePath + "\" + SimpleCrypt(noteFile) + ".ant")
+        noteDateTime = IO.File.GetLastWriteTime(noteFilePath + IO.Path.DirectorySeparatorChar + SimpleCrypt(noteFile) + ".ant")
 
         Dim gp As DevComponents.DotNetBar.SuperGrid.GridPanel = taskList.PrimaryGrid
         gp.Rows.Clear()
@@ -171,8 +171,8 @@ Public Class ctlNewTaskList
             If noteFile <> TextBox1.Text Then
                 ' The target name is checked first so that renaming never replaces an existing
                 ' note.
-                If FileIO.FileSystem.FileExists(noteFilePath + "\" + SimpleCrypt(TextBox1.Text) + ".ant") = False Then
-                    FileIO.FileSystem.RenameFile(noteFilePath + "\" + noteFile + ".ant", SimpleCrypt(TextBox1.Text) + ".ant")
+                If FileIO.FileSystem.FileExists(noteFilePath + IO.Path.DirectorySeparatorChar + SimpleCrypt(TextBox1.Text) + ".ant") = False Then
+                    FileIO.FileSystem.RenameFile(noteFilePath + IO.Path.DirectorySeparatorChar + noteFile + ".ant", SimpleCrypt(TextBox1.Text) + ".ant")
                     noteFile = TextBox1.Text
                 Else
                     MsgBox("Rename failed. A note with that name already exists")
@@ -220,11 +220,11 @@ Public Class ctlNewTaskList
             noteContent = Devv.Core.Crypto.Cipher.AESEncrypt(noteContent, noteBookPassword)
         End If
 
-        writeFileContent(noteFilePath + "\" + SimpleCrypt(TextBox1.Text) + ".ant", noteContent)
+        writeFileContent(noteFilePath + IO.Path.DirectorySeparatorChar + SimpleCrypt(TextBox1.Text) + ".ant", noteContent)
 
         ' Storing our own write time keeps changeWatch from reporting this save as an outside
         ' change.
-        noteDateTime = IO.File.GetLastWriteTime(noteFilePath + "\" + SimpleCrypt(TextBox1.Text) + ".ant")
+        noteDateTime = IO.File.GetLastWriteTime(noteFilePath + IO.Path.DirectorySeparatorChar + SimpleCrypt(TextBox1.Text) + ".ant")
 
         updateNoteTree(noteFilePath)
         createTilesView(noteFilePath)
@@ -355,7 +355,7 @@ Public Class ctlNewTaskList
         ' Every branch leaves saveable True. A clashing title gets " (new)" appended before
         ' saving.
         If noteFile <> TextBox1.Text Then
-            If FileIO.FileSystem.FileExists(noteFilePath + "\" + TextBox1.Text + ".ant") = True Then
+            If FileIO.FileSystem.FileExists(noteFilePath + IO.Path.DirectorySeparatorChar + TextBox1.Text + ".ant") = True Then
                 MsgBox("A task list with this title already exists")
                 TextBox1.Text = TextBox1.Text + " (new)"
                 saveable = True
@@ -513,7 +513,7 @@ Public Class ctlNewTaskList
     ''' </summary>
     Private Sub changeWatch_Tick(sender As Object, e As EventArgs) Handles changeWatch.Tick
         If Me.noteFile <> "" Then
-            Dim newDateCheck As DateTime = IO.File.GetLastWriteTime(noteFilePath + "\" + SimpleCrypt(noteFile) + ".ant")
+            Dim newDateCheck As DateTime = IO.File.GetLastWriteTime(noteFilePath + IO.Path.DirectorySeparatorChar + SimpleCrypt(noteFile) + ".ant")
             If newDateCheck <> Me.noteDateTime Then
                 changeWatch.Enabled = False
                 Dim result As DialogResult = MessageBox.Show("This task list has been updated whilst you've been editing it. Do you want to load the updated task list? Your changes will be lost.", "Task List Changes Detected", MessageBoxButtons.YesNo)

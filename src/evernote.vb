@@ -27,7 +27,7 @@ Public Class evernote
         Dim newNode As TreeNode
 
         treeIcons.Images.Clear()
-        Dim objImage As Image = Image.FromFile(notesmanager.apppath & "\resources\book.ico")
+        Dim objImage As Image = Image.FromFile(notesmanager.apppath & IO.Path.DirectorySeparatorChar & "resources" & IO.Path.DirectorySeparatorChar & "book.ico")
         treeIcons.Images.Add("folderroot", objImage)
 
 
@@ -78,7 +78,7 @@ Public Class evernote
             For Each MyDir In My.Computer.FileSystem.GetDirectories(DirPath)
                 ' This is the last backslash, so the Substring calls below take the last segment,
                 ' e.g. "C:\Notes\Work" gives "Work".
-                firstDotPos = MyDir.LastIndexOf("\")
+                firstDotPos = MyDir.LastIndexOf(IO.Path.DirectorySeparatorChar)
                 FileCount = IO.Directory.GetFiles(MyDir, "*.anf").Length
 
                 If FileCount <> 0 Then
@@ -94,8 +94,8 @@ Public Class evernote
                 Node.LastNode.Name = MyDir
                 Node.LastNode.ImageIndex = 0
 
-                If File.Exists(MyDir & "\notesfolder.ico") Then
-                    Dim objImage2 As Image = Image.FromFile(MyDir & "\notesfolder.ico")
+                If File.Exists(MyDir & IO.Path.DirectorySeparatorChar & "notesfolder.ico") Then
+                    Dim objImage2 As Image = Image.FromFile(MyDir & IO.Path.DirectorySeparatorChar & "notesfolder.ico")
                     treeIcons.Images.Add("folder-" & myFolder, objImage2)
                     Node.LastNode.SelectedImageKey = "folder-" & myFolder
                     Node.LastNode.StateImageKey = "folder-" & myFolder
@@ -182,13 +182,13 @@ Public Class evernote
         'if note title exists already then add "Evernote - " in front of it
 
         noteTitle = ToFileName(CStr(noteTitle))
-        Dim xFileName As String = notepath & "\" & noteTitle & ".anf"
+        Dim xFileName As String = notepath & IO.Path.DirectorySeparatorChar & noteTitle & ".anf"
 
         If Not xFileName = "" Then
             ' Only one prefix is tried, and the prefixed name is not checked again.
             If FileIO.FileSystem.FileExists(xFileName) Then
                 noteTitle = "Evernote - " & noteTitle
-                xFileName = notepath & "\" & noteTitle & ".anf"
+                xFileName = notepath & IO.Path.DirectorySeparatorChar & noteTitle & ".anf"
             End If
         End If
         Dim xTXString As String = ""

@@ -9,11 +9,11 @@ Public Class frmCreateFolder
     Private Sub openNoteBook_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles createFolder.Click
         ' The existing folder is reported here, because CreateDirectory would otherwise pass
         ' silently over it.
-        If Directory.Exists(parentLocation & "\" & newFoldername.Text) Then
+        If Directory.Exists(parentLocation & IO.Path.DirectorySeparatorChar & newFoldername.Text) Then
             MessageBox.Show("A folder with this name already exists. Please enter a different name.")
             Exit Sub
         End If
-        Microsoft.VisualBasic.FileIO.FileSystem.CreateDirectory(parentLocation & "\" & newFoldername.Text)
+        Microsoft.VisualBasic.FileIO.FileSystem.CreateDirectory(parentLocation & IO.Path.DirectorySeparatorChar & newFoldername.Text)
 
         Me.Close()
     End Sub

@@ -21,7 +21,7 @@ Public Class importFiles
 
         Dim NewNode        As TreeNode
         ' Image.FromFile keeps the icon file locked while the image is alive.
-        Dim achk As Image = Image.FromFile(notesmanager.apppath & "\resources\book.ico")
+        Dim achk As Image = Image.FromFile(notesmanager.apppath & IO.Path.DirectorySeparatorChar & "resources" & IO.Path.DirectorySeparatorChar & "book.ico")
 
         treeIcons.Images.Add("folderroot", achk)
 
@@ -79,7 +79,7 @@ Public Class importFiles
 
         ' Example: "C:\docs\my.report (v2).txt" gives "my.report (v2)", then "myreport v2". The
         ' name must contain a dot, or LastIndexOf returns -1 and Substring throws.
-        notetitle = importPath.Text.Substring(importPath.Text.LastIndexOf("\") + 1)
+        notetitle = importPath.Text.Substring(importPath.Text.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
         notetitle = notetitle.Substring(0, notetitle.LastIndexOf("."))
         notetitle = notetitle.Replace(".", "")
         notetitle = notetitle.Replace("#", "")
@@ -155,7 +155,7 @@ Public Class importFiles
         ' A node that already has children is left alone, so a repeated call adds no duplicates.
         If Node.Nodes.Count = 0 Then
             For Each FullPath In My.Computer.FileSystem.GetDirectories(DirPath)
-                StartPos = (FullPath.LastIndexOf("\"))
+                StartPos = (FullPath.LastIndexOf(IO.Path.DirectorySeparatorChar))
 
                 noteCount = IO.Directory.GetFiles(FullPath, "*.anf").Length
 
@@ -175,9 +175,9 @@ Public Class importFiles
                 Node.LastNode.ImageIndex = 0
 
 
-                If IO.File.Exists(FullPath & "\notesfolder.ico") Then
+                If IO.File.Exists(FullPath & IO.Path.DirectorySeparatorChar & "notesfolder.ico") Then
 
-                    Dim achk As Image = Image.FromFile(FullPath & "\notesfolder.ico")
+                    Dim achk As Image = Image.FromFile(FullPath & IO.Path.DirectorySeparatorChar & "notesfolder.ico")
 
                     treeIcons.Images.Add("folder-" & noteder, achk)
                     Node.LastNode.SelectedImageKey = "folder-" & noteder
@@ -204,7 +204,7 @@ Public Class importFiles
 
 
         'Set the note path to the existing path
-        NoteFile = notepath & "\" & titleText & ".anf"
+        NoteFile = notepath & IO.Path.DirectorySeparatorChar & titleText & ".anf"
 
 
         If NoteFile <> "" Then
@@ -215,7 +215,7 @@ Public Class importFiles
                 ' again.
                 noteTitle = "Import - " & noteTitle
 
-                NoteFile = notepath & "\" & noteTitle & ".anf"
+                NoteFile = notepath & IO.Path.DirectorySeparatorChar & noteTitle & ".anf"
 
             End If
         End If

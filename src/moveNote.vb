@@ -14,7 +14,7 @@ Public Class moveNote
     Sub createNoteBookTreeImport()
 
         treeIcons.Images.Clear()
-        Dim myimage As Image = Image.FromFile(notesmanager.apppath + "\resources\book.ico")
+        Dim myimage As Image = Image.FromFile(notesmanager.apppath + IO.Path.DirectorySeparatorChar & "resources" & IO.Path.DirectorySeparatorChar & "book.ico")
         treeIcons.Images.Add("folderroot", myimage)
         TreeViewNotes.Nodes.Clear()
 
@@ -70,21 +70,21 @@ Public Class moveNote
 
                     ' Folders with .anf files show a count, e.g. "Work (3)"; Tag and Name keep the
                     ' full path.
-                    Node.Nodes.Add(sub_dir.Substring(sub_dir.LastIndexOf("\") + 1, Len(sub_dir) - sub_dir.LastIndexOf("\") - 1) + " (" & fileCount & ")")
+                    Node.Nodes.Add(sub_dir.Substring(sub_dir.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1, Len(sub_dir) - sub_dir.LastIndexOf(IO.Path.DirectorySeparatorChar) - 1) + " (" & fileCount & ")")
 
                 Else
-                    Node.Nodes.Add(sub_dir.Substring(sub_dir.LastIndexOf("\") + 1, Len(sub_dir) - sub_dir.LastIndexOf("\") - 1))
+                    Node.Nodes.Add(sub_dir.Substring(sub_dir.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1, Len(sub_dir) - sub_dir.LastIndexOf(IO.Path.DirectorySeparatorChar) - 1))
 
                 End If
 
 
-                Dim imgName As String = sub_dir.Substring(sub_dir.LastIndexOf("\") + 1, Len(sub_dir) - sub_dir.LastIndexOf("\") - 1)
+                Dim imgName As String = sub_dir.Substring(sub_dir.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1, Len(sub_dir) - sub_dir.LastIndexOf(IO.Path.DirectorySeparatorChar) - 1)
                 Node.LastNode.Tag = sub_dir
                 Node.LastNode.Name = sub_dir
                 Node.LastNode.ImageIndex = 0
 
-                If IO.File.Exists(sub_dir & "\notesfolder.ico") Then
-                    Dim myimagefolder As Image = Image.FromFile(sub_dir & "\notesfolder.ico")
+                If IO.File.Exists(sub_dir & IO.Path.DirectorySeparatorChar & "notesfolder.ico") Then
+                    Dim myimagefolder As Image = Image.FromFile(sub_dir & IO.Path.DirectorySeparatorChar & "notesfolder.ico")
                     treeIcons.Images.Add("folder-" & imgName, myimagefolder)
                     Node.LastNode.SelectedImageKey = "folder-" & imgName
                     Node.LastNode.StateImageKey = "folder-" & imgName
@@ -135,15 +135,15 @@ Public Class moveNote
 
             If item <> "" Then
 
-                filename = item.Substring(item.LastIndexOf("\") + 1)
-                folder = item.Substring(0, item.LastIndexOf("\"))
+                filename = item.Substring(item.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
+                folder = item.Substring(0, item.LastIndexOf(IO.Path.DirectorySeparatorChar))
 
                 ' Existing files are never overwritten; each skip is counted for the message at
                 ' the end.
-                If System.IO.File.Exists(thisLocation & "\" & filename) = True Then
+                If System.IO.File.Exists(thisLocation & IO.Path.DirectorySeparatorChar & filename) = True Then
                     folderExists += 1
                 Else
-                    IO.File.Move(item, thisLocation & "\" & filename)
+                    IO.File.Move(item, thisLocation & IO.Path.DirectorySeparatorChar & filename)
                     ' Both views are rebuilt after each move.
                     createNoteBookTree()
                     createTilesView(folder)

@@ -28,7 +28,7 @@ Public Class newNoteBook
         noteBookPassword = password
         noteBookTitle = nnbTitle.Text
         notebookPath = nnbPath.Text
-        noteBookFullPath = notebookPath & "\" & noteBookTitle
+        noteBookFullPath = notebookPath & IO.Path.DirectorySeparatorChar & noteBookTitle
 
         ' An empty title makes this the chosen folder itself, which exists, so the dialog stops
         ' here.
@@ -58,17 +58,17 @@ Public Class newNoteBook
             fcntnt = rcntnt
         End If
 
-        If System.IO.File.Exists(notebookPath & "\" & noteBookTitle & ".anb") Then
+        If System.IO.File.Exists(notebookPath & IO.Path.DirectorySeparatorChar & noteBookTitle & ".anb") Then
             System.Windows.Forms.MessageBox.Show("A notebook of this name already exists in the path specified")
             Exit Sub
         End If
 
-        writeFileContent(notebookPath & "\" & noteBookTitle & ".anb", fcntnt)
+        writeFileContent(notebookPath & IO.Path.DirectorySeparatorChar & noteBookTitle & ".anb", fcntnt)
         ' From here noteBookFullPath names the .anb file rather than the folder, and notebookPath
         ' names the notebook's own folder. For example, C:\Notes with title Work gives
         ' C:\Notes\Work.anb and C:\Notes\Work.
-        noteBookFullPath = notebookPath & "\" & noteBookTitle & ".anb"
-        notebookPath = notebookPath & "\" & noteBookTitle
+        noteBookFullPath = notebookPath & IO.Path.DirectorySeparatorChar & noteBookTitle & ".anb"
+        notebookPath = notebookPath & IO.Path.DirectorySeparatorChar & noteBookTitle
         loadNotebook(noteBookFullPath)
         Me.Close()
 

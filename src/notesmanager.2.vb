@@ -51,6 +51,8 @@ Partial Public Class notesmanager
     Friend WithEvents ElementStyle4 As DevComponents.DotNetBar.ElementStyle
     Friend WithEvents ElementStyle5 As DevComponents.DotNetBar.ElementStyle
 
+    Private Const WM_ACTIVATEAPP As Integer = &H1C
+
     ''' <summary>
     ''' Runs the base handler first, then saves the notebook and all notes each time the application
     ''' loses activation (WM_ACTIVATEAPP with a zero WParam), so switching to another program writes

@@ -51,10 +51,10 @@ Partial Public Class notesmanager
 
         Preferences.cbodefaultFont.SelectedText = "Tahoma"
         ' A layout saved under appDataPath takes precedence over the one in apppath.
-        If FileIO.FileSystem.FileExists(appDataPath & "\ui_layout.dnb") Then
-            DotNetBarManager1.LoadDefinition(appDataPath & "\ui_layout.dnb")
+        If FileIO.FileSystem.FileExists(appDataPath & IO.Path.DirectorySeparatorChar & "ui_layout.dnb") Then
+            DotNetBarManager1.LoadDefinition(appDataPath & IO.Path.DirectorySeparatorChar & "ui_layout.dnb")
         Else
-            DotNetBarManager1.LoadDefinition(apppath & "\ui_layout.dnb")
+            DotNetBarManager1.LoadDefinition(apppath & IO.Path.DirectorySeparatorChar & "ui_layout.dnb")
         End If
 
         ' Captions are set after LoadDefinition so the loaded definition cannot replace them.
@@ -79,8 +79,8 @@ Partial Public Class notesmanager
         ' ui_layout.cfg holds four lines in order: Left, Top, Width, Height, each converted to an
         ' integer. A line that doesn't convert throws and the remaining lines are skipped, but
         ' values already assigned stay.
-        If FileIO.FileSystem.FileExists(appDataPath & "\ui_layout.cfg") Then
-            Dim ui_config As New StreamReader(appDataPath & "\ui_layout.cfg")
+        If FileIO.FileSystem.FileExists(appDataPath & IO.Path.DirectorySeparatorChar & "ui_layout.cfg") Then
+            Dim ui_config As New StreamReader(appDataPath & IO.Path.DirectorySeparatorChar & "ui_layout.cfg")
             Try
                 Me.Left = ui_config.ReadLine
                 Me.Top = ui_config.ReadLine
@@ -575,18 +575,18 @@ Partial Public Class notesmanager
         Dim folder As String = ""
         ' path is the note's full file path from Tag, split at the last backslash. A Tag without a
         ' backslash makes the folder Substring throw.
-        filename = path.Substring(path.LastIndexOf("\") + 1)
-        folder = path.Substring(0, path.LastIndexOf("\"))
+        filename = path.Substring(path.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
+        folder = path.Substring(0, path.LastIndexOf(IO.Path.DirectorySeparatorChar))
         ' The prefix is added again until the name is free, e.g. "Plan.anf" becomes "Copy Of
         ' Plan.anf", then "Copy Of Copy Of Plan.anf" if that exists too.
         filename = "Copy Of " & filename
-        While File.Exists(folder & "\" & filename)
+        While File.Exists(folder & IO.Path.DirectorySeparatorChar & filename)
             filename = "Copy Of " & filename
         End While
         ' File.Copy without an overwrite flag throws if the target exists; the loop above ensures
         ' the name is free at this point. Only SelectedNode is duplicated, even when several notes
         ' are selected.
-        File.Copy(path, folder & "\" & filename)
+        File.Copy(path, folder & IO.Path.DirectorySeparatorChar & filename)
         createNoteBookTree()
 
         MessageBox.Show("Note successfully duplicated")
@@ -613,8 +613,8 @@ Partial Public Class notesmanager
 
         Dim filename As String = ""
         Dim folder As String = ""
-        filename = path.Substring(path.LastIndexOf("\") + 1)
-        folder = path.Substring(0, path.LastIndexOf("\"))
+        filename = path.Substring(path.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
+        folder = path.Substring(0, path.LastIndexOf(IO.Path.DirectorySeparatorChar))
 
         Dim Result As DialogResult = MessageBox.Show("Are you sure you want to delete this note?", "Delete Note", MessageBoxButtons.YesNo)
 

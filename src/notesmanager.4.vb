@@ -265,7 +265,7 @@ Partial Public Class notesmanager
                 Dim dest As Object = dragNode.Tag
                 ' A dropped note whose name already exists in the destination folder is refused
                 ' outright. Nothing is moved, and the drag flag is cleared before leaving.
-                If (File.Exists(dest & "\" & moveNode.Name) = True) Then
+                If (File.Exists(dest & IO.Path.DirectorySeparatorChar & moveNode.Name) = True) Then
                     MessageBox.Show("A note with the same name as the one you dropped here already exists.")
                     dragDrp = False
                     Exit Sub
@@ -276,12 +276,12 @@ Partial Public Class notesmanager
                 ' moves. The editor is then no longer holding the old path. The match is a
                 ' substring test of the open note's folder and file inside the dragged node's Tag.
                 If Not IsNothing(getNoteControl) Then
-                    If InStr(moveNode.Tag, getNoteControl.noteFilePath & "\" & getNoteControl.noteFile) > 0 Then
+                    If InStr(moveNode.Tag, getNoteControl.noteFilePath & IO.Path.DirectorySeparatorChar & getNoteControl.noteFile) > 0 Then
                         closeExistingNote(False)
                     End If
                 End If
 
-                File.Move(moveNode.Tag, dest & "\" & selectedNote.Substring((selectedNote.LastIndexOf("\") + 1)))
+                File.Move(moveNode.Tag, dest & IO.Path.DirectorySeparatorChar & selectedNote.Substring((selectedNote.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)))
             End If
 
             ' The tree is rebuilt after the move so both folders show their new contents. The
@@ -426,12 +426,12 @@ Partial Public Class notesmanager
         Dim result As DialogResult = MessageBox.Show("Are you sure you want to reset the user interface?", "Reset Interface", MessageBoxButtons.YesNo)
         If result = DialogResult.Yes Then
 
-            File.Delete(appDataPath + "\ui_layout.dnb")
+            File.Delete(appDataPath + IO.Path.DirectorySeparatorChar & "ui_layout.dnb")
 
-            If FileIO.FileSystem.FileExists(appDataPath + "\ui_layout.dnb") Then
-                DotNetBarManager1.LoadDefinition(appDataPath + "\ui_layout.dnb")
+            If FileIO.FileSystem.FileExists(appDataPath + IO.Path.DirectorySeparatorChar & "ui_layout.dnb") Then
+                DotNetBarManager1.LoadDefinition(appDataPath + IO.Path.DirectorySeparatorChar & "ui_layout.dnb")
             Else
-                DotNetBarManager1.LoadDefinition(apppath + "\ui_layout.dnb")
+                DotNetBarManager1.LoadDefinition(apppath + IO.Path.DirectorySeparatorChar & "ui_layout.dnb")
             End If
         End If
     End Sub
@@ -507,7 +507,7 @@ Partial Public Class notesmanager
     End Sub
 
     Private Sub UserGuideToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles UserGuideToolStripMenuItem.Click
-        Process.Start(apppath + "\help\Notes Manager User Guide.chm")
+        Process.Start(apppath + IO.Path.DirectorySeparatorChar & "help" & IO.Path.DirectorySeparatorChar & "Notes Manager User Guide.chm")
     End Sub
 
 
@@ -551,12 +551,12 @@ Partial Public Class notesmanager
         Dim result As DialogResult = MessageBox.Show("Are you sure you want to reset the user interface?", "Reset Interface", MessageBoxButtons.YesNo)
         If result = DialogResult.Yes Then
 
-            File.Delete(appDataPath + "\ui_layout.dnb")
+            File.Delete(appDataPath + IO.Path.DirectorySeparatorChar & "ui_layout.dnb")
 
-            If FileIO.FileSystem.FileExists(appDataPath + "\ui_layout.dnb") Then
-                DotNetBarManager1.LoadDefinition(appDataPath + "\ui_layout.dnb")
+            If FileIO.FileSystem.FileExists(appDataPath + IO.Path.DirectorySeparatorChar & "ui_layout.dnb") Then
+                DotNetBarManager1.LoadDefinition(appDataPath + IO.Path.DirectorySeparatorChar & "ui_layout.dnb")
             Else
-                DotNetBarManager1.LoadDefinition(apppath + "\ui_layout.dnb")
+                DotNetBarManager1.LoadDefinition(apppath + IO.Path.DirectorySeparatorChar & "ui_layout.dnb")
             End If
         End If
     End Sub
