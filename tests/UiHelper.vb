@@ -1,0 +1,121 @@
+Imports System.Threading
+
+''' <summary>
+''' Shared set-up for the tests: a fresh HOME (Mono keeps the registry and app data under it), the
+''' stand-in desktop opener on PATH, and a way to answer modal dialogs through their own buttons.
+''' </summary>
+Public Module UiHelper
+
+    Public ReadOnly TestHome As String = MakeHome()
+
+    Private uiThread As Thread
+    Private marshal As Control
+    Private ReadOnly answers As New List(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
+    Private WithEvents answerTimer As System.Windows.Forms.Timer
+
+    Private Function MakeHome() As String
+        Dim home As String = Path.Combine(Path.GetTempPath(), "dalrania-test-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(home)
+        Environment.SetEnvironmentVariable("HOME", home)
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.Combine(home, ".config"))
+        Environment.SetEnvironmentVariable("XDG_OPEN_LOG", Path.Combine(home, "xdg-open.log"))
+        Return home
+    End Function
+
+    ''' <summary>
+    ''' Runs the action on the one thread that owns every window of the tests, with its message loop.
+    ''' </summary>
+    Public Sub OnUi(ByVal action As Action)
+        SyncLock answers
+            If uiThread Is Nothing Then
+                Dim ready As New ManualResetEvent(False)
+                uiThread = New Thread(Sub()
+                                          marshal = New Control()
+                                          marshal.CreateControl()
+                                          Dim h = marshal.Handle
+                                          answerTimer = New System.Windows.Forms.Timer()
+                                          answerTimer.Interval = 50
+                                          answerTimer.Start()
+                                          ready.Set()
+                                          Application.Run()
+                                      End Sub)
+                uiThread.SetApartmentState(ApartmentState.STA)
+                uiThread.IsBackground = True
+                uiThread.Start()
+                ready.WaitOne()
+            End If
+        End SyncLock
+        Dim failure As Exception = Nothing
+        marshal.Invoke(New MethodInvoker(Sub()
+                                             Try
+                                                 action()
+                                             Catch ex As Exception
+                                                 failure = ex
+                                             End Try
+                                         End Sub))
+        If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
+    End Sub
+
+    ''' <summary>Queues an answer: the first open form that matches is handled by act, once.</summary>
+    Public Sub Answer(ByVal match As Func(Of Form, Boolean), ByVal act As Action(Of Form))
+        SyncLock answers
+            answers.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(match, act))
+        End SyncLock
+    End Sub
+
+    ''' <summary>Answers the next form with this title by clicking its button with this text.</summary>
+    Public Sub Click(ByVal formTitle As String, ByVal buttonText As String, Optional ByVal before As Action(Of Form) = Nothing)
+        Answer(Function(f) f.Text = formTitle AndAlso f.Visible,
+               Sub(f)
+                   If before IsNot Nothing Then before(f)
+                   FindButton(f, buttonText).PerformClick()
+               End Sub)
+    End Sub
+
+    Public Function FindButton(ByVal parent As Control, ByVal text As String) As Button
+        For Each c As Control In parent.Controls
+            If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = text Then Return c
+            Dim inner As Button = FindButton(c, text)
+            If inner IsNot Nothing Then Return inner
+        Next
+        Return Nothing
+    End Function
+
+    Public Function Pending() As Integer
+        SyncLock answers
+            Return answers.Count
+        End SyncLock
+    End Function
+
+    Private Sub answerTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles answerTimer.Tick
+        Dim forms As Form() = Application.OpenForms.Cast(Of Form)().ToArray()
+        Dim found As Form = Nothing
+        Dim act As Action(Of Form) = Nothing
+        SyncLock answers
+            For Each entry In answers
+                found = forms.FirstOrDefault(entry.Key)
+                If found IsNot Nothing Then
+                    answers.Remove(entry)
+                    act = entry.Value
+                    Exit For
+                End If
+            Next
+        End SyncLock
+        If act IsNot Nothing Then act(found)
+    End Sub
+
+    ''' <summary>Runs the message loop for a while so that the window paints and timers fire.</summary>
+    Public Sub Pump(Optional ByVal ms As Integer = 200)
+        Dim until As DateTime = DateTime.Now.AddMilliseconds(ms)
+        While DateTime.Now < until
+            Application.DoEvents()
+            Thread.Sleep(10)
+        End While
+    End Sub
+
+    Public Function NewFolder(ByVal name As String) As String
+        Dim p As String = Path.Combine(TestHome, name & "-" & Guid.NewGuid().ToString("N").Substring(0, 6))
+        Directory.CreateDirectory(p)
+        Return p
+    End Function
+End Module
