@@ -1411,7 +1411,12 @@ Namespace DevComponents.DotNetBar.SuperGrid
             Dim r As GridRow = RowOf(e.RowIndex)
             If r Is Nothing Then Exit Sub
             panel.SetActiveRowQuiet(r)
-            Dim rect As Rectangle = view.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False)
+            Dim rect As Rectangle
+            If e.ColumnIndex < 0 Then
+                rect = view.GetRowDisplayRectangle(e.RowIndex, False)
+            Else
+                rect = view.GetCellDisplayRectangle(e.ColumnIndex, e.RowIndex, False)
+            End If
             Dim mouse As New MouseEventArgs(e.Button, e.Clicks, rect.X + e.X + view.Left, rect.Y + e.Y + view.Top, e.Delta)
             inViewEvent += 1
             Try
