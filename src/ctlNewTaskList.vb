@@ -498,7 +498,7 @@ Public Class ctlNewTaskList
             ' Rows are only flagged inside the loop and purged afterwards, so the Rows collection
             ' is not changed while it is enumerated.
             For Each gr As DevComponents.DotNetBar.SuperGrid.GridRow In taskList.PrimaryGrid.Rows
-                If gr.Cells("State").Value = 1 Then
+                If gr.Cells("State").Value = True Or gr.Cells("State").Value = 1 Then
                     gr.IsDeleted = True
                 End If
             Next
