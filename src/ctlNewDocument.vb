@@ -153,7 +153,7 @@ Public Class ctlNewDocument
     ''' </summary>
     Public Sub simplifyFormatting()
         Dim selStart As Integer = TextControl1.SelectionStart
-        Dim selLength As Integer = TextControl1.SelectionLength
+        Dim selLength As Integer = TextControl1.SelectedText.Length
         TextControl1.SelectAll()
         TextControl1.SelectionFont = New Font(defaultFontName(), defaultFontSize(), FontStyle.Regular, GraphicsUnit.Point)
         TextControl1.SelectionColor = defaultTextColour()
@@ -170,7 +170,7 @@ Public Class ctlNewDocument
     Private Sub formatParagraphs(ByVal size As Single, ByVal style As FontStyle)
         Dim content As String = TextControl1.Text
         Dim selStart As Integer = TextControl1.SelectionStart
-        Dim selEnd As Integer = selStart + TextControl1.SelectionLength
+        Dim selEnd As Integer = selStart + TextControl1.SelectedText.Length
         Dim paragraphStart As Integer = 0
         If selStart > 0 Then
             paragraphStart = content.LastIndexOf(ControlChars.Lf, selStart - 1) + 1

@@ -269,8 +269,10 @@ Namespace TXTextControl
         ''' change does not touch. Without a selection it sets the typing font.
         ''' </summary>
         Friend Sub ChangeSelectionFont(ByVal change As Func(Of Font, Font))
+            ' The selection's length is read from SelectedText: Mono's SelectionLength counts each
+            ' line break twice.
             Dim start As Integer = SelectionStart
-            Dim length As Integer = SelectionLength
+            Dim length As Integer = SelectedText.Length
             If length = 0 Then
                 Dim f As Font = SelectionFont
                 If f Is Nothing Then
@@ -342,7 +344,7 @@ Namespace TXTextControl
                 End If
             End If
             Dim start As Integer = SelectionStart
-            Dim length As Integer = SelectionLength
+            Dim length As Integer = SelectedText.Length
             Dim content As String = Text
             ' The start of each paragraph touched by the selection, last first so that earlier
             ' positions stay valid while tabs go in or out.
@@ -491,7 +493,7 @@ Namespace TXTextControl
             If matchCase.Checked Then
                 options = RichTextBoxFinds.MatchCase
             End If
-            Dim from As Integer = box.SelectionStart + box.SelectionLength
+            Dim from As Integer = box.SelectionStart + box.SelectedText.Length
             Dim found As Integer = -1
             If from < box.TextLength Then
                 found = box.Find(findWhat.Text, from, options)
