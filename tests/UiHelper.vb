@@ -101,7 +101,8 @@ Public Module UiHelper
                 End If
             Next
         End SyncLock
-        If act IsNot Nothing Then act(found)
+        ' Run after the tick returns: a modal dialog opened inside a tick would stop the timer.
+        If act IsNot Nothing Then marshal.BeginInvoke(act, found)
     End Sub
 
     ''' <summary>Runs the message loop for a while so that the window paints and timers fire.</summary>
@@ -111,6 +112,32 @@ Public Module UiHelper
             Application.DoEvents()
             Thread.Sleep(10)
         End While
+    End Sub
+
+    Public ReadOnly Property Main As Global.DalraNia.notesmanager
+        Get
+            Return Global.DalraNia.My.MyProject.Forms.notesmanager
+        End Get
+    End Property
+
+    ''' <summary>True when the activation dialog refused the key typed into it at the start.</summary>
+    Public ActivationRefused As Boolean
+
+    ''' <summary>
+    ''' Shows the main window once, as the program's start does. The activation dialog it opens is
+    ''' given a key, whose refusal is recorded, and then closed through its Close button.
+    ''' </summary>
+    Public Sub StartApp()
+        If Main.Visible Then Return
+        Click("Activation", "Activate", Sub(f) f.Controls("serialNumber").Text = "AAAA-BBBB-CCCC-DDDD")
+        Answer(Function(f) f.Visible AndAlso f.Modal AndAlso f.Text <> "Activation" AndAlso FindButton(f, "OK") IsNot Nothing,
+               Sub(f)
+                   ActivationRefused = True
+                   FindButton(f, "OK").PerformClick()
+               End Sub)
+        Click("Activation", "Close")
+        Main.Show()
+        Pump(300)
     End Sub
 
     Public Function NewFolder(ByVal name As String) As String
