@@ -10,6 +10,8 @@ Public Module UiHelper
 
     Private uiThread As Thread
     Private marshal As Control
+    ' Exceptions thrown while answering a dialog; OnUi rethrows them at the end of the test's action.
+    Private ReadOnly Failures As New List(Of Exception)
     Private ReadOnly answers As New List(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
     Private WithEvents answerTimer As System.Windows.Forms.Timer
 
@@ -53,6 +55,8 @@ Public Module UiHelper
                                                  failure = ex
                                              End Try
                                          End Sub))
+        If failure Is Nothing AndAlso Failures.Count > 0 Then failure = Failures(0)
+        Failures.Clear()
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
@@ -102,7 +106,13 @@ Public Module UiHelper
             Next
         End SyncLock
         ' Run after the tick returns: a modal dialog opened inside a tick would stop the timer.
-        If act IsNot Nothing Then marshal.BeginInvoke(act, found)
+        If act IsNot Nothing Then marshal.BeginInvoke(New MethodInvoker(Sub()
+                                                                           Try
+                                                                               act(found)
+                                                                           Catch ex As Exception
+                                                                               Failures.Add(ex)
+                                                                           End Try
+                                                                       End Sub))
     End Sub
 
     ''' <summary>Runs the message loop for a while so that the window paints and timers fire.</summary>
@@ -138,7 +148,41 @@ Public Module UiHelper
         Click("Activation", "Close")
         Main.Show()
         Pump(300)
+        ' Under the test host Application.StartupPath is the host's folder; the program's own folder,
+        ' with resources/ and the shipped layout, is the tests' output folder.
+        Main.apppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd(IO.Path.DirectorySeparatorChar)
     End Sub
+
+    Public Function Field(ByVal f As Control, ByVal name As String) As Control
+        Return f.Controls.Find(name, True)(0)
+    End Function
+
+    ''' <summary>The texts of the message boxes answered by Message, oldest first.</summary>
+    Public ReadOnly Messages As New List(Of String)
+
+    ''' <summary>Answers the next message box (a modal form of Windows Forms itself) with that button.</summary>
+    Public Sub Message(Optional ByVal buttonText As String = "OK")
+        Answer(Function(f) f.Visible AndAlso f.Modal AndAlso f.GetType().Assembly Is GetType(Form).Assembly AndAlso FindButton(f, buttonText) IsNot Nothing,
+               Sub(f)
+                   Dim textField = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                   Messages.Add(If(textField Is Nothing, f.Text, CStr(textField.GetValue(f))))
+                   FindButton(f, buttonText).PerformClick()
+               End Sub)
+    End Sub
+
+    ''' <summary>Makes a notebook through File > New Note Book and its dialog; returns its folder.</summary>
+    Public Function NewNotebook(ByVal title As String, Optional ByVal password As String = "") As String
+        Dim location As String = NewFolder("books")
+        Click("Create New Note Book", "Create Note Book", Sub(f)
+                                                              Field(f, "nnbTitle").Text = title
+                                                              Field(f, "nnbPath").Text = location
+                                                              Field(f, "nnbPassword1").Text = password
+                                                              Field(f, "nnbPassword2").Text = password
+                                                          End Sub)
+        Main.NewNoteBookToolStripMenuItem.PerformClick()
+        Pump()
+        Return Path.Combine(location, title)
+    End Function
 
     Public Function NewFolder(ByVal name As String) As String
         Dim p As String = Path.Combine(TestHome, name & "-" & Guid.NewGuid().ToString("N").Substring(0, 6))
