@@ -35,6 +35,7 @@ Public Module UiHelper
                                           marshal = New Control()
                                           marshal.CreateControl()
                                           Dim h = marshal.Handle
+                                          AddHandler Application.ThreadException, Sub(s, e) Failures.Add(e.Exception)
                                           answerTimer = New System.Windows.Forms.Timer()
                                           answerTimer.Interval = 50
                                           answerTimer.Start()
