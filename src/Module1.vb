@@ -1153,7 +1153,6 @@ Module Module1
                             item.selectedColor = Color.FromArgb(value)
                         ElseIf TypeOf item Is ComboBox Then
                             item.text = value
-                            item.selectedText = value
                         Else
                             item.text = value
                         End If
@@ -1174,10 +1173,8 @@ Module Module1
             Dim fontsp As System.Drawing.Font = New Font("Calibri", 14, FontStyle.Regular, GraphicsUnit.Point)
             If fontsp.Name <> "Calibri" Then
                 Preferences.cbodefaultFont.Text = "Arial"
-                Preferences.cbodefaultFont.SelectedText = "Arial"
             Else
                 Preferences.cbodefaultFont.Text = "Calibri"
-                Preferences.cbodefaultFont.SelectedText = "Calibri"
             End If
         End If
 

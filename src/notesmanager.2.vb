@@ -79,10 +79,11 @@ Partial Public Class notesmanager
             loadDoc = True
             Me.Visible = False
         Else
+            ' Normal first: bounds loadSettings sets on a minimised form are lost under Mono.
+            Me.WindowState = FormWindowState.Normal
+
             'Loading the products settings
             loadSettings()
-
-            Me.WindowState = FormWindowState.Normal
 
             'Setting up the parameters of the evaluation form for this instance and checking the serial number..
             evalForm.lblAppName.Text = "Notes Manager"

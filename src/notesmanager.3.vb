@@ -49,7 +49,6 @@ Partial Public Class notesmanager
             Preferences.cbodefaultFont.Items.Add(_font.Name)
         Next
 
-        Preferences.cbodefaultFont.SelectedText = "Tahoma"
         ' A layout saved under appDataPath takes precedence over the one in apppath.
         If FileIO.FileSystem.FileExists(appDataPath & IO.Path.DirectorySeparatorChar & "ui_layout.dnb") Then
             DotNetBarManager1.LoadDefinition(appDataPath & IO.Path.DirectorySeparatorChar & "ui_layout.dnb")

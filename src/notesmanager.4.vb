@@ -524,8 +524,8 @@ Partial Public Class notesmanager
         Focus()
         Update()
         ' The first show runs the deferred start-up work: settings, tile layout, default page and
-        ' licence check. Clearing loading afterwards makes this happen only once.
-        If loading = True Then
+        ' licence check. Clearing loadDoc afterwards makes this happen only once.
+        If loadDoc = True Then
             loadSettings()
             resizeTileList()
             loadDefaultpage()
@@ -541,7 +541,7 @@ Partial Public Class notesmanager
 
                 evalForm.ShowDialog()
             End If
-            loading = False
+            loadDoc = False
         End If
 
 
@@ -594,8 +594,7 @@ Partial Public Class notesmanager
         WindowState = FormWindowState.Normal
 
 
-        ' Same one-time start-up as the tray menu's show handler, but gated by loadDoc rather than
-        ' loading. Each flag only guards its own handler.
+        ' Same one-time start-up as the tray menu's show handler, gated by the same loadDoc.
         If loadDoc = True Then
             loadSettings()
             resizeTileList()

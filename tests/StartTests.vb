@@ -3,6 +3,63 @@
 ''' <summary>Jobs 1-4: the start, preferences, window layout, tray, help and exit.</summary>
 Public Class StartTests
 
+    Private Const SettingsKey As String = "Software\GarbeVo\NotesManager\Settings"
+
+    Private ReadOnly Property Prefs As Global.DalraNia.Preferences
+        Get
+            Return Global.DalraNia.My.MyProject.Forms.Preferences
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Runs body, then puts the saved settings and the Preferences controls back as they were, so
+    ''' that no other test sees this test's options.
+    ''' </summary>
+    Private Sub KeepingSettings(ByVal body As Action)
+        Dim saved As New Dictionary(Of String, Object)
+        Using key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(SettingsKey)
+            If key IsNot Nothing Then
+                For Each name In key.GetValueNames()
+                    saved(name) = key.GetValue(name)
+                Next
+            End If
+        End Using
+        Dim p = Prefs
+        Dim checks = {p.chkOpenLastNotebook, p.chkStartMinimized, p.CreateBackOnOpen, p.advancedNotesEdit, p.advancedTaskEdit}
+        Dim checkStates = checks.Select(Function(c) c.Checked).ToArray()
+        Dim texts = {p.lastOpened.Text, p.autoBackupPath.Text, p.cbodefaultFont.Text}
+        Dim size = p.defaultTextSize.Value
+        Dim colour = p.defaultTextColor.SelectedColor
+        Try
+            body()
+        Finally
+            Global.DalraNia.Module1.loading = True
+            For i = 0 To checks.Length - 1
+                checks(i).Checked = checkStates(i)
+            Next
+            p.lastOpened.Text = texts(0)
+            p.autoBackupPath.Text = texts(1)
+            p.cbodefaultFont.Text = texts(2)
+            p.defaultTextSize.Value = size
+            p.defaultTextColor.SelectedColor = colour
+            Global.DalraNia.Module1.loading = False
+            Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree(SettingsKey, False)
+            If saved.Count > 0 Then
+                Using key = Microsoft.Win32.Registry.CurrentUser.CreateSubKey(SettingsKey)
+                    For Each kv In saved
+                        key.SetValue(kv.Key, kv.Value)
+                    Next
+                End Using
+            End If
+        End Try
+    End Sub
+
+    Private Function Setting(ByVal name As String) As String
+        Using key = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(SettingsKey)
+            Return If(key Is Nothing, Nothing, CStr(key.GetValue(name)))
+        End Using
+    End Function
+
     <Fact>
     Public Sub StartShowsTreeWelcomePageAndRefusesAnyKey()
         OnUi(Sub()
@@ -12,6 +69,223 @@ Public Class StartTests
                  Assert.Equal({"Open Note Book...", "New Note Book..."}, Main.TreeViewNotes.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text).ToArray())
                  Assert.NotNull(Main.ControlContainer.Controls("ctlReadOnly"))
                  Assert.True(Main.NotifyIcon1.Visible)
+             End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Each change in Options > Preferences is saved in the registry; loadOptions (the next start)
+    ''' puts it back, and a new note starts in the default note options.
+    ''' </summary>
+    <Fact>
+    Public Sub PreferencesAreSavedAndComeBackAtTheNextStart()
+        OnUi(Sub()
+                 StartApp()
+                 KeepingSettings(
+                     Sub()
+                         Main.PreferencesToolStripMenuItem.PerformClick()
+                         Pump()
+                         Dim p = Prefs
+                         Assert.True(p.Visible)
+                         Dim font As String = FontFamily.Families.Select(Function(f) f.Name).First(Function(n) n <> p.cbodefaultFont.Text)
+                         p.chkOpenLastNotebook.Checked = Not p.chkOpenLastNotebook.Checked
+                         p.CreateBackOnOpen.Checked = Not p.CreateBackOnOpen.Checked
+                         p.advancedNotesEdit.Checked = Not p.advancedNotesEdit.Checked
+                         p.defaultTextSize.Value = 17
+                         p.defaultTextColor.SelectedColor = Color.FromArgb(255, 200, 10, 20)
+                         p.cbodefaultFont.Text = font
+                         Dim wanted = {p.chkOpenLastNotebook.Checked, p.CreateBackOnOpen.Checked, p.advancedNotesEdit.Checked}
+
+                         Assert.Equal(CStr(wanted(0)), Setting("chkOpenLastNotebook"))
+                         Assert.Equal(CStr(wanted(1)), Setting("CreateBackOnOpen"))
+                         Assert.Equal(CStr(wanted(2)), Setting("advancedNotesEdit"))
+                         Assert.Equal("17", Setting("defaultTextSize"))
+                         Assert.Equal(CStr(Color.FromArgb(255, 200, 10, 20).ToArgb()), Setting("defaultTextColor"))
+                         Assert.Equal(font, Setting("cbodefaultFont"))
+
+                         ' The window closes by hiding; the next start begins from other values.
+                         p.Close()
+                         Assert.False(p.Visible)
+                         Global.DalraNia.Module1.loading = True
+                         p.chkOpenLastNotebook.Checked = Not wanted(0)
+                         p.CreateBackOnOpen.Checked = Not wanted(1)
+                         p.advancedNotesEdit.Checked = Not wanted(2)
+                         p.defaultTextSize.Value = 9
+                         p.defaultTextColor.SelectedColor = Color.Black
+                         p.cbodefaultFont.Text = ""
+                         Global.DalraNia.Module1.loading = False
+
+                         Global.DalraNia.Module1.loadOptions()
+
+                         Assert.Equal(wanted, {p.chkOpenLastNotebook.Checked, p.CreateBackOnOpen.Checked, p.advancedNotesEdit.Checked})
+                         Assert.Equal(17D, p.defaultTextSize.Value)
+                         Assert.Equal(Color.FromArgb(255, 200, 10, 20).ToArgb(), p.defaultTextColor.SelectedColor.ToArgb())
+                         Assert.Equal(font, p.cbodefaultFont.Text)
+                         ' Nothing was written back while the options were being loaded.
+                         Assert.Equal("17", Setting("defaultTextSize"))
+
+                         Using note As New Global.DalraNia.ctlNewDocument()
+                             Assert.Equal(17.0F, note.TextControl1.Font.SizeInPoints)
+                             Assert.Equal(font, note.TextControl1.Font.Name)
+                             Assert.Equal(Color.FromArgb(255, 200, 10, 20).ToArgb(), note.TextControl1.ForeColor.ToArgb())
+                         End Using
+                     End Sub)
+             End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' With "start minimised" the load only hides the window; the tray's Show then does the start:
+    ''' the activation dialog, the last notebook (opened again) and its backup on open.
+    ''' </summary>
+    <Fact>
+    Public Sub StartMinimisedShowFromTrayOpensLastNotebookAndBacksItUp()
+        OnUi(Sub()
+                 StartApp()
+                 KeepingSettings(
+                     Sub()
+                         Dim title As String = "Last" & Guid.NewGuid().ToString("N").Substring(0, 6)
+                         Dim book As String = NewNotebook(title)
+                         Assert.EndsWith(title & ".anb", Setting("lastOpened"))
+                         Main.CloseNoteBookToolStripMenuItem.PerformClick()
+                         Pump()
+                         Dim backups As String = NewFolder("autobackup")
+                         Main.PreferencesToolStripMenuItem.PerformClick()
+                         Pump()
+                         Dim p = Prefs
+                         p.SuperTabControl1.SelectedTabIndex = 0
+                         p.chkStartMinimized.Checked = True
+                         p.chkOpenLastNotebook.Checked = True
+                         p.CreateBackOnOpen.Checked = True
+                         p.FolderBrowserDialog1.SelectedPath = backups
+                         Answer(Function(f) f.Visible AndAlso f.Modal AndAlso FindButton(f, "OK") IsNot Nothing AndAlso FindButton(f, "Cancel") IsNot Nothing,
+                                Sub(f) FindButton(f, "OK").PerformClick())
+                         p.btnBrowse.PerformClick()
+                         Assert.Equal(backups, Setting("autoBackupPath"))
+                         p.Close()
+
+                         ' The next start: the program's own Load, with the options just saved.
+                         Global.DalraNia.Module1.loading = True
+                         p.chkStartMinimized.Checked = False
+                         p.chkOpenLastNotebook.Checked = False
+                         p.lastOpened.Text = ""
+                         Global.DalraNia.Module1.loading = False
+                         Try
+                             Main.GetType().GetMethod("frmnotesmanager_Load", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main, {Main, EventArgs.Empty})
+                             Main.apppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd(IO.Path.DirectorySeparatorChar)
+                             Assert.False(Main.Visible)
+                             Assert.DoesNotContain(Main.TreeViewNotes.Nodes.Cast(Of TreeNode)(), Function(n) n.Text.StartsWith(title))
+
+                             Dim activation As Boolean = False
+                             Click("Activation", "Close", Sub(f) activation = True)
+                             Main.ShowNotesManagerToolStripMenuItem.PerformClick()
+                             Pump()
+                             Assert.True(activation)
+                             Assert.True(Main.Visible)
+                             Assert.StartsWith(title, Main.TreeViewNotes.Nodes(0).Text)
+                             Assert.Single(Directory.GetFiles(backups, title & "_backup_*.zip"))
+                             Assert.NotNull(Main.ControlContainer.Controls("ctlReadOnly"))
+                             ' The start is done once: a second Show asks nothing.
+                             Main.ShowNotesManagerToolStripMenuItem.PerformClick()
+                             Pump()
+                             Assert.Equal(0, Pending())
+                         Finally
+                             Main.Show()
+                             Main.CloseNoteBookToolStripMenuItem.PerformClick()
+                         End Try
+                     End Sub)
+             End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' saveLayout (the close) writes the bounds and the bar layout to app data; loadSettings (the
+    ''' next start) brings them back; Reset User Interface loads the shipped layout again.
+    ''' </summary>
+    <Fact>
+    Public Sub BoundsAndBarLayoutComeBackAndResetLoadsTheShippedLayout()
+        OnUi(Sub()
+                 StartApp()
+                 Dim treePart = CType(Main.DockSite1.DocumentDockContainer.Documents(0), DevComponents.DotNetBar.DocumentBarContainer)
+                 Dim cfg As String = Path.Combine(Main.appDataPath, "ui_layout.cfg")
+                 Dim dnb As String = Path.Combine(Main.appDataPath, "ui_layout.dnb")
+                 Try
+                     Main.WindowState = FormWindowState.Normal
+                     Main.Bounds = New Rectangle(40, 30, 930, 660)
+                     treePart.Width = 250
+                     Main.DockContainerItem3.Selected = True
+                     Global.DalraNia.Module1.saveLayout()
+                     Assert.Equal({"40", "30", "930", "660"}, File.ReadAllLines(cfg))
+                     Assert.True(File.Exists(dnb))
+
+                     Main.Bounds = New Rectangle(80, 70, 850, 620)
+                     treePart.Width = 120
+                     Main.DockContainerItem2.Selected = True
+                     Main.loadSettings()
+                     Pump()
+                     Assert.Equal(New Rectangle(40, 30, 930, 660), Main.Bounds)
+                     Assert.Equal(250, treePart.Width)
+                     Assert.True(Main.DockContainerItem3.Selected)
+
+                     Message("No")
+                     Main.ResetUserInterfaceToolStripMenuItem.PerformClick()
+                     Pump()
+                     Assert.True(File.Exists(dnb))
+                     Message("Yes")
+                     Main.ResetUserInterfaceToolStripMenuItem.PerformClick()
+                     Pump()
+                     Assert.False(File.Exists(dnb))
+                     Assert.Equal(196, treePart.Width)
+                     Assert.True(Main.DockContainerItem2.Selected)
+                 Finally
+                     File.Delete(cfg)
+                     File.Delete(dnb)
+                     Main.WindowState = FormWindowState.Normal
+                     Main.Show()
+                 End Try
+             End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The tray's Show brings the hidden window back; the About boxes,
+    ''' the user guide handed to the desktop opener, and the welcome page.
+    ''' </summary>
+    <Fact>
+    Public Sub TrayAndAboutMenus()
+        OnUi(Sub()
+                 StartApp()
+                 ' Minimising ends in hiding the window (SizeChanged); under Xvfb, with no window
+                 ' manager, a window cannot be minimised, so the test hides it as that handler does.
+                 Main.Visible = False
+                 Main.ShowNotesManagerToolStripMenuItem.PerformClick()
+                 Pump()
+                 Assert.True(Main.Visible)
+                 Assert.Equal(FormWindowState.Normal, Main.WindowState)
+
+                 Main.AboutNotesManagerToolStripMenuItem1.PerformClick()
+                 Pump()
+                 Dim about = Global.DalraNia.My.MyProject.Forms.frmAbout
+                 Assert.True(about.Visible)
+                 Assert.Contains(My.Application.Info.Version.ToString(), about.lblProduct.Text)
+                 FindButton(about, "OK").PerformClick()
+                 Pump()
+                 Dim answered As Boolean = False
+                 Click(about.Text, "OK", Sub(f) answered = True)
+                 Main.AboutNotesManagerToolStripMenuItem.PerformClick()
+                 Assert.True(answered)
+
+                 Dim log As String = Environment.GetEnvironmentVariable("XDG_OPEN_LOG")
+                 Dim guide As String = Path.Combine(Main.apppath, "help", "Notes Manager User Guide.chm")
+                 Assert.True(File.Exists(guide))
+                 Main.UserGuideToolStripMenuItem.PerformClick()
+                 Dim until As DateTime = DateTime.Now.AddSeconds(10)
+                 While DateTime.Now < until AndAlso Not (File.Exists(log) AndAlso File.ReadAllLines(log).Any(Function(l) l.EndsWith("Notes Manager User Guide.chm")))
+                     Pump(100)
+                 End While
+                 Assert.Contains(File.ReadAllLines(log), Function(l) Path.GetFullPath(l) = Path.GetFullPath(guide))
+
+                 For Each page In Main.ControlContainer.Controls.OfType(Of Global.DalraNia.ctlReadOnly)().ToList()
+                     page.Dispose()
+                 Next
+                 Main.ShowWelcomeNoteToolStripMenuItem.PerformClick()
+                 Assert.NotNull(Main.ControlContainer.Controls("ctlReadOnly"))
              End Sub)
     End Sub
 End Class
