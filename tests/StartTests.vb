@@ -1,3 +1,4 @@
+Imports System.Diagnostics
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>Jobs 1-4: the start, preferences, window layout, tray, help and exit.</summary>
@@ -287,4 +288,47 @@ Public Class StartTests
                  Assert.NotNull(Main.ControlContainer.Controls("ctlReadOnly"))
              End Sub)
     End Sub
+
+    ' Exit ends the process (End), so it runs in the real program as a separate process, driven
+    ' with xdotool like a person: close the activation dialog, then File > Exit Application.
+    <Fact>
+    Public Sub ExitSavesTheLayoutAndEndsTheProgram()
+        Dim home As String = NewFolder("exit-home")
+        Dim info As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DalraNia.exe") & """")
+        info.UseShellExecute = False
+        info.EnvironmentVariables("HOME") = home
+        info.EnvironmentVariables("XDG_CONFIG_HOME") = Path.Combine(home, ".config")
+        ' The tests' own main window has the same title: the program's is the one that is new.
+        Dim before As String() = Xdo("search --name ""^Notes Manager$""")
+        Using program As Process = Process.Start(info)
+            Try
+                Xdo("windowfocus --sync " & Xdo("search --sync --name ^Activation$")(0) & " key Escape")
+                Dim main As String = Nothing
+                Do While main Is Nothing AndAlso Not program.HasExited
+                    main = Xdo("search --name ""^Notes Manager$""").Except(before).FirstOrDefault()
+                    Threading.Thread.Sleep(200)
+                Loop
+                Threading.Thread.Sleep(1000)
+                Xdo("windowfocus --sync " & main & " mousemove --window " & main & " 28 14 click 1")
+                Threading.Thread.Sleep(500)
+                Xdo("key Up Return")
+                Assert.True(program.WaitForExit(20000))
+            Finally
+                If Not program.HasExited Then program.Kill()
+            End Try
+        End Using
+        Assert.Single(Directory.GetFiles(home, "ui_layout.cfg", SearchOption.AllDirectories))
+        Assert.Single(Directory.GetFiles(home, "ui_layout.dnb", SearchOption.AllDirectories))
+    End Sub
+
+    Private Function Xdo(ByVal arguments As String) As String()
+        Dim info As New ProcessStartInfo("xdotool", arguments)
+        info.UseShellExecute = False
+        info.RedirectStandardOutput = True
+        Using tool As Process = Process.Start(info)
+            Dim output As String = tool.StandardOutput.ReadToEnd()
+            Assert.True(tool.WaitForExit(30000))
+            Return output.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries)
+        End Using
+    End Function
 End Class
