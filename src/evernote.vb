@@ -53,9 +53,7 @@ Public Class evernote
 
 
         End If
-        ' The root shows noteBookTitle, and its Tag is replaced with the name it displayed just
-        ' before.
-        TreeViewNotes.Nodes(0).Tag = TreeViewNotes.Nodes(0).Text
+        ' The root shows noteBookTitle and keeps the notebook path in Tag, where the import saves.
         TreeViewNotes.Nodes(0).Text = noteBookTitle
         TreeViewNotes.ExpandAll()
 

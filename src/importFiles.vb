@@ -42,10 +42,8 @@ Public Class importFiles
             Throw New System.IO.DirectoryNotFoundException
         End If
 
-        ' Tag must take the Text before Text is replaced by the notebook title, or Tag would hold
+        ' The root keeps the notebook path in Tag, as the import saves there; only its Text shows
         ' the title.
-        TreeViewNotes.Nodes(0).Tag = TreeViewNotes.Nodes(0).Text
-
         TreeViewNotes.Nodes(0).Text = noteBookTitle
 
         TreeViewNotes.ExpandAll()

@@ -252,6 +252,8 @@ Namespace TXTextControl
             s = Regex.Replace(s, "\s*[\r\n]+\s*", " ")
             s = Regex.Replace(s, "<br\s*/?>", vbLf, RegexOptions.IgnoreCase)
             s = Regex.Replace(s, "</?(td|th)\b[^>]*>", vbTab, RegexOptions.IgnoreCase)
+            ' A block that ends where the next begins is one paragraph break, not two.
+            s = Regex.Replace(s, "</(p|div|li|h[1-6]|blockquote|pre)\s*>\s*(?=<(p|div|li|h[1-6]|blockquote|pre)\b)", "", RegexOptions.IgnoreCase)
             s = Regex.Replace(s, "</?(p|div|tr|li|ul|ol|h[1-6]|table|blockquote|pre|en-note)\b[^>]*>", vbLf, RegexOptions.IgnoreCase)
             s = Regex.Replace(s, "<[^>]+>", "")
             s = System.Net.WebUtility.HtmlDecode(s)
