@@ -67,8 +67,9 @@ Public Class StartTests
                  StartApp()
                  Assert.True(Main.Visible)
                  Assert.True(ActivationRefused)
-                 Assert.Equal({"Open Note Book...", "New Note Book..."}, Main.TreeViewNotes.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text).ToArray())
-                 Assert.NotNull(Main.ControlContainer.Controls("ctlReadOnly"))
+                 ' What the window showed right after the start, before any test opened a notebook.
+                 Assert.Equal({"Open Note Book...", "New Note Book..."}, StartTreeNodes)
+                 Assert.True(StartedWithWelcomePage)
                  Assert.True(Main.NotifyIcon1.Visible)
              End Sub)
     End Sub

@@ -134,6 +134,10 @@ Public Module UiHelper
     ''' <summary>True when the activation dialog refused the key typed into it at the start.</summary>
     Public ActivationRefused As Boolean
 
+    ''' <summary>The notebook tree's nodes and whether the welcome page showed, right after the start.</summary>
+    Public StartTreeNodes As String()
+    Public StartedWithWelcomePage As Boolean
+
     ''' <summary>
     ''' Shows the main window once, as the program's start does. The activation dialog it opens is
     ''' given a key, whose refusal is recorded, and then closed through its Close button.
@@ -149,6 +153,8 @@ Public Module UiHelper
         Click("Activation", "Close")
         Main.Show()
         Pump(300)
+        StartTreeNodes = Main.TreeViewNotes.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text).ToArray()
+        StartedWithWelcomePage = Main.ControlContainer.Controls("ctlReadOnly") IsNot Nothing
         ' Under the test host Application.StartupPath is the host's folder; the program's own folder,
         ' with resources/ and the shipped layout, is the tests' output folder.
         Main.apppath = AppDomain.CurrentDomain.BaseDirectory.TrimEnd(IO.Path.DirectorySeparatorChar)
