@@ -990,11 +990,12 @@ Module Module1
         newList.BringToFront()
 
 
+        oktocreate = False
         newListLayout.ShowDialog()
-        ' When the layout dialog leaves oktocreate False, the editors are closed through
-        ' closeExistingNote and no tile is added.
+        ' When the layout dialog leaves oktocreate False, the unsaved list is dropped: no file and
+        ' no tile are made.
         If oktocreate = False Then
-            closeExistingNote()
+            newList.Dispose()
             Exit Sub
         End If
         With notesmanager.notesList

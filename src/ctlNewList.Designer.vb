@@ -91,6 +91,7 @@ Partial Class ctlNewList
         '
         'changeWatch
         '
+        Me.changeWatch.Enabled = True
         Me.changeWatch.Interval = 1000
         '
         'CopyFileToolStripMenuItem

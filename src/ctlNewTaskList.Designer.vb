@@ -357,6 +357,7 @@ Partial Class ctlNewTaskList
         '
         'changeWatch
         '
+        Me.changeWatch.Enabled = True
         Me.changeWatch.Interval = 1000
         '
         'SaveFileDialog1

@@ -7,6 +7,8 @@ Public Class newListItem
 
     Private Sub newListItem_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ctl = getNoteControl()
+        ' The dialog is shown again for each entry: the inputs of the last showing go first.
+        Panel1.Controls.Clear()
         Dim colName As String
         Dim colType As String
         Dim vert As Integer = 15

@@ -25,11 +25,11 @@ Public Class newListLayout
     Private Sub btnUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUp.Click
         If lstColumns.SelectedIndex <= 0 Then Exit Sub
         Dim NI = lstColumns.SelectedIndex - 1
-        ' The copy goes in above the item, so the selected original moves down one and is the one
-        ' removed next. For example, with the item at 3, the copy lands at 2 and the original, now
-        ' at 4, is removed.
+        ' The copy goes in above the item, so the original moves down one and is the one removed
+        ' next. For example, with the item at 3, the copy lands at 2 and the original, now at 4, is
+        ' removed (Mono's list box leaves the selection at the old index, so it is not used here).
         lstColumns.Items.Insert(NI, lstColumns.SelectedItem)
-        lstColumns.Items.RemoveAt(lstColumns.SelectedIndex)
+        lstColumns.Items.RemoveAt(NI + 2)
         lstColumns.SelectedIndex = NI
     End Sub
 
