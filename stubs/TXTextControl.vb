@@ -158,6 +158,16 @@ Namespace TXTextControl
 
         Public Property ViewMode As ViewMode
 
+        ' A click gives the text the keyboard. Mono leaves the focus where it was when the
+        ' container already counts this control as its active one (as after Focus() was called
+        ' before the editor was placed on the form).
+        Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+            If Not Focused Then
+                Focus()
+            End If
+            MyBase.OnMouseDown(e)
+        End Sub
+
         Public ReadOnly Property Selection As Selection
             Get
                 Return _selection
@@ -177,6 +187,14 @@ Namespace TXTextControl
                     If text.TrimStart().StartsWith("{\rtf") Then
                         Try
                             Me.Rtf = text
+                            ' The last paragraph's closing \par does not open another one, as in
+                            ' the RTF Save writes (Mono's RichTextBox reads it as a new, empty
+                            ' paragraph, so each save and load would add an empty line).
+                            If Me.Text.EndsWith(vbLf) Then
+                                Me.Select(Me.Text.Length - 1, 1)
+                                Me.SelectedText = ""
+                                Me.Select(0, 0)
+                            End If
                         Catch ex As ArgumentException
                             Me.Text = text
                         End Try
