@@ -232,6 +232,13 @@ Public Class ctlNewDocument
             notesmanager.ShowHideAdvancedEditingToolStripMenuItem.Enabled = True
             notesmanager.ShowHideTaskListDescriptionPanelToolStripMenuItem.Enabled = False
             notesmanager.SpellCheckToolStripMenuItem.Enabled = True
+            ' The Edit commands too, as openNote sets them: a New Note is not opened through it.
+            For Each item As ToolStripMenuItem In New ToolStripMenuItem() {notesmanager.CutToolStripMenuItem, notesmanager.CopyToolStripMenuItem, notesmanager.PasteToolStripMenuItem, notesmanager.UndoToolStripMenuItem, notesmanager.RedoToolStripMenuItem, notesmanager.SelectAllToolStripMenuItem}
+                item.Enabled = True
+                item.Visible = True
+            Next
+            notesmanager.ToolStripMenuItem2.Visible = True
+            notesmanager.ToolStripMenuItem3.Visible = True
         End If
     End Sub
 

@@ -265,7 +265,7 @@ Partial Public Class notesmanager
                 Dim dest As Object = dragNode.Tag
                 ' A dropped note whose name already exists in the destination folder is refused
                 ' outright. Nothing is moved, and the drag flag is cleared before leaving.
-                If (File.Exists(dest & IO.Path.DirectorySeparatorChar & moveNode.Name) = True) Then
+                If (File.Exists(dest & IO.Path.DirectorySeparatorChar & My.Computer.FileSystem.GetName(moveNode.Tag)) = True) Then
                     MessageBox.Show("A note with the same name as the one you dropped here already exists.")
                     dragDrp = False
                     Exit Sub

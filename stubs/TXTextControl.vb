@@ -186,15 +186,7 @@ Namespace TXTextControl
                 Case StringStreamType.RichTextFormat
                     If text.TrimStart().StartsWith("{\rtf") Then
                         Try
-                            Me.Rtf = text
-                            ' The last paragraph's closing \par does not open another one, as in
-                            ' the RTF Save writes (Mono's RichTextBox reads it as a new, empty
-                            ' paragraph, so each save and load would add an empty line).
-                            If Me.Text.EndsWith(vbLf) Then
-                                Me.Select(Me.Text.Length - 1, 1)
-                                Me.SelectedText = ""
-                                Me.Select(0, 0)
-                            End If
+                            SetRtf(text)
                         Catch ex As ArgumentException
                             Me.Text = text
                         End Try
@@ -207,6 +199,85 @@ Namespace TXTextControl
                     Me.Text = text
             End Select
             ClearUndo()
+            undoStates.Clear()
+            redoStates.Clear()
+            lastState = Nothing
+            RememberChange()
+        End Sub
+
+        ' Undo and redo keep whole states (RTF and caret): Mono's own undo of a RichTextBox mixes
+        ' up the text after a paste. Every change of text or format is one step.
+        Private ReadOnly undoStates As New Stack(Of KeyValuePair(Of String, Integer))
+        Private ReadOnly redoStates As New Stack(Of KeyValuePair(Of String, Integer))
+        Private lastState As KeyValuePair(Of String, Integer)?
+        Private holdChanges As Boolean
+
+        Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
+            MyBase.OnHandleCreated(e)
+            RememberChange()
+        End Sub
+
+        Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
+            MyBase.OnTextChanged(e)
+            RememberChange()
+        End Sub
+
+        Private Sub RememberChange()
+            If holdChanges OrElse Not IsHandleCreated Then
+                Exit Sub
+            End If
+            Dim now As New KeyValuePair(Of String, Integer)(Rtf, SelectionStart)
+            If lastState.HasValue AndAlso lastState.Value.Key <> now.Key Then
+                undoStates.Push(lastState.Value)
+                redoStates.Clear()
+            End If
+            lastState = now
+        End Sub
+
+        Public Shadows Sub Undo()
+            StepTo(undoStates, redoStates)
+        End Sub
+
+        Public Shadows Sub Redo()
+            StepTo(redoStates, undoStates)
+        End Sub
+
+        ' Ctrl+Z and Ctrl+Y take the same steps.
+        Protected Overrides Function ProcessCmdKey(ByRef msg As Message, ByVal keyData As Keys) As Boolean
+            If keyData = (Keys.Control Or Keys.Z) Then
+                Undo()
+                Return True
+            ElseIf keyData = (Keys.Control Or Keys.Y) Then
+                Redo()
+                Return True
+            End If
+            Return MyBase.ProcessCmdKey(msg, keyData)
+        End Function
+
+        Private Sub StepTo(ByVal source As Stack(Of KeyValuePair(Of String, Integer)), ByVal other As Stack(Of KeyValuePair(Of String, Integer)))
+            RememberChange()
+            If source.Count = 0 Then
+                Exit Sub
+            End If
+            other.Push(lastState.Value)
+            Dim state As KeyValuePair(Of String, Integer) = source.Pop()
+            holdChanges = True
+            SetRtf(state.Key)
+            Me.Select(Math.Min(state.Value, Text.Length), 0)
+            holdChanges = False
+            lastState = New KeyValuePair(Of String, Integer)(Rtf, SelectionStart)
+        End Sub
+
+        Private Sub SetRtf(ByVal text As String)
+            Me.Rtf = text
+            ' The last paragraph's closing \par does not open another one, as in the RTF Save
+            ' writes (Mono's RichTextBox reads it as a new, empty paragraph, so each save and load
+            ' would add an empty line).
+            If Me.Text.EndsWith(vbLf) Then
+                Me.Select(Me.Text.Length - 1, 1)
+                Me.SelectedText = ""
+                Me.Select(0, 0)
+            End If
         End Sub
 
         Public Overloads Sub Save(ByRef text As String, ByVal format As StringStreamType)
@@ -289,6 +360,13 @@ Namespace TXTextControl
         ''' change does not touch. Without a selection it sets the typing font.
         ''' </summary>
         Friend Sub ChangeSelectionFont(ByVal change As Func(Of Font, Font))
+            holdChanges = True
+            FontOfRuns(change)
+            holdChanges = False
+            RememberChange()
+        End Sub
+
+        Private Sub FontOfRuns(ByVal change As Func(Of Font, Font))
             ' The selection's length is read from SelectedText: Mono's SelectionLength counts each
             ' line break twice.
             Dim start As Integer = SelectionStart
@@ -355,6 +433,13 @@ Namespace TXTextControl
         ''' no paragraph indent (Mono's does not), each paragraph gets or loses a leading tab.
         ''' </summary>
         Friend Sub ChangeIndent(ByVal direction As Integer)
+            holdChanges = True
+            IndentParagraphs(direction)
+            holdChanges = False
+            RememberChange()
+        End Sub
+
+        Private Sub IndentParagraphs(ByVal direction As Integer)
             Dim before As Integer = SelectionIndent
             Dim wanted As Integer = Math.Max(0, before + direction * IndentStep)
             If wanted <> before Then
