@@ -74,7 +74,12 @@ Namespace SuperSpellChecker
                     Select Case dialog.Action
                         Case SpellCheckAction.Change
                             box.Select(m.Index, word.Length)
+                            Dim wordFont As Font = box.SelectionFont
                             box.SelectedText = dialog.Replacement
+                            If wordFont IsNot Nothing Then
+                                box.Select(m.Index, dialog.Replacement.Length)
+                                box.SelectionFont = wordFont
+                            End If
                             position = m.Index + dialog.Replacement.Length
                         Case SpellCheckAction.IgnoreAll
                             ignored.Add(word)

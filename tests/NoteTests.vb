@@ -332,6 +332,8 @@ Public Class NoteTests
                  Dim book As String = NewNotebook("Spell")
                  Dim ed As ctlNewDocument = NewNote(book, "Garden")
                  ed.TextControl1.SelectedText = "We grow tomatos and potatos"
+                 ed.TextControl1.Select(8, 7)
+                 Main.ItalicToolStripMenuItem.PerformClick()
                  Dim offered As New List(Of String)
                  Dim suggestions As New List(Of String)
                  Answer(Function(f) f.Visible AndAlso f.Text = "Spell Check" AndAlso FindButton(f, "Change") IsNot Nothing,
@@ -350,6 +352,8 @@ Public Class NoteTests
                  Assert.Contains("tomatoes", suggestions)
                  Assert.Equal("The spell check is complete.", Messages.Last())
                  Assert.Equal("We grow tomatoes and potatos", ed.TextControl1.Text)
+                 ed.TextControl1.Select(8, 8)
+                 Assert.True(ed.TextControl1.SelectionFont.Italic)
                  Assert.Equal(0, Pending())
                  Module1.closeExistingNote()
              End Sub)
