@@ -293,6 +293,8 @@ Module Module1
         rootImage = Image.FromFile(notesmanager.apppath & IO.Path.DirectorySeparatorChar & "resources" & IO.Path.DirectorySeparatorChar & "book.ico")
         notesmanager.treeIcons.Images.Add("folderroot", rootImage)
         notesmanager.TreeViewNotes.Nodes.Clear()
+        ' Mono keeps a removed descendant as SelectedNode; the old tree's node must not be read later.
+        notesmanager.TreeViewNotes.SelectedNode = Nothing
         If Directory.Exists(notebookPath) Then
             Dim noteCount As Integer
             Dim noteCountTxt As String
@@ -1007,14 +1009,18 @@ Module Module1
     End Sub
 
     ''' <summary>
-    ''' Removes the icon of the notebook root folder only, not that of the selected folder.
+    ''' Removes the icon of the selected folder, which then shows the default folder icon.
     ''' </summary>
     Public Sub removeFolderIcon()
         Dim noteFolder As String = ""
         Dim noteIcon As String
         'set note folderIcon
 
-        noteFolder = notebookPath
+        If IsNothing(notesmanager.TreeViewNotes.SelectedNode) = True Then
+            'no folder selected do nothing
+            Exit Sub
+        End If
+        noteFolder = notesmanager.TreeViewNotes.SelectedNode.Tag
         noteIcon = noteFolder & IO.Path.DirectorySeparatorChar & "notesfolder.ico"
         If File.Exists(noteIcon) = True Then
             ' Resetting the attributes clears ReadOnly, which would make File.Delete fail; Hidden
@@ -1367,7 +1373,7 @@ Module Module1
             notesmanager.notesList.Nodes.Clear()
             'remove the old directory and book file
             Try
-                Directory.Delete(notebookPath & "_old")
+                Directory.Delete(notebookPath & "_old", True)
                 File.Delete(noteBookFullPath & "_old")
             Catch
                 MessageBox.Show("Restoration successful, but couldn't delete previous state. You can delete these manually by looking in your notebook save path for the file and folders ending in _old")

@@ -25,17 +25,17 @@ Public Class newNoteBook
             Exit Sub
         End If
 
+        ' An empty title makes this the chosen folder itself, which exists, so the dialog stops
+        ' here, before the open notebook's title and paths are replaced.
+        If FileIO.FileSystem.DirectoryExists(nnbPath.Text & IO.Path.DirectorySeparatorChar & nnbTitle.Text) Then
+            MsgBox("Note Book with this title already exists in the selected location")
+            Exit Sub
+        End If
+
         noteBookPassword = password
         noteBookTitle = nnbTitle.Text
         notebookPath = nnbPath.Text
         noteBookFullPath = notebookPath & IO.Path.DirectorySeparatorChar & noteBookTitle
-
-        ' An empty title makes this the chosen folder itself, which exists, so the dialog stops
-        ' here.
-        If FileIO.FileSystem.DirectoryExists(noteBookFullPath) Then
-            MsgBox("Note Book with this title already exists in the selected location")
-            Exit Sub
-        End If
 
         FileIO.FileSystem.CreateDirectory(noteBookFullPath)
 

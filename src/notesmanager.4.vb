@@ -227,9 +227,8 @@ Partial Public Class notesmanager
 
     Private Sub RenameFolderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RenameFolderToolStripMenuItem.Click
         If Not IsNothing(TreeViewNotes.SelectedNode) Then
-            ' Index is the node's position among its siblings, so a node at position 0 under any
-            ' parent gets no rename dialog.
-            If TreeViewNotes.SelectedNode.Index = 0 Then
+            ' Level 0 is the notebook's root folder, which gets no rename dialog.
+            If TreeViewNotes.SelectedNode.Level = 0 Then
 
             Else
                 RenameFolder.ShowDialog()
