@@ -377,15 +377,18 @@ Public Class NotebookTests
                  Main.CreateNewFolderToolStripMenuItem.PerformClick()
                  Pump(50)
 
-                 ' Alpha is the first folder under the root: it is renamed like any other.
-                 SelectFolder(a)
-                 Click("Rename Folder", "Rename", Sub(f) Field(f, "newFoldername").Text = "Beta")
+                 ' The first folder under the root is renamed like any other.
+                 Dim first As String = CStr(Tree.Nodes(0).Nodes(0).Tag)
+                 Dim second As String = CStr(Tree.Nodes(0).Nodes(1).Tag)
+                 SelectFolder(first)
+                 Click("Rename Folder", "Rename", Sub(f) Field(f, "newFoldername").Text = Path.GetFileName(second))
                  Message()
                  Click("Rename Folder", "Rename", Sub(f) Field(f, "newFoldername").Text = "Gamma")
                  Main.RenameFolderToolStripMenuItem.PerformClick()
                  Pump(50)
                  Dim g As String = Path.Combine(nb, "Gamma")
-                 Assert.False(Directory.Exists(a))
+                 Assert.False(Directory.Exists(first))
+                 Assert.True(Directory.Exists(second))
                  Assert.True(Directory.Exists(g))
                  Assert.NotNull(FindNode(Tree.Nodes, g))
 
@@ -507,7 +510,7 @@ Public Class NotebookTests
                  WriteNote(Path.Combine(nb, "Keep.anf"), "{\rtf1 keep}", "s1")
                  Dim zip As String = Path.Combine(NewFolder("bk"), "saved.zip")
                  Messages.Clear()
-                 Click("Backup Note Book", "Backup")
+                 Click("Backup Note Book", "Backup", Sub(f) Field(f, "nnbPath").Text = "")
                  Message()
                  MakeBackup(zip)
                  Assert.Contains("Please specify", Messages(0))
