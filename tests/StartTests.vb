@@ -323,7 +323,7 @@ Public Class StartTests
     End Sub
 
     Private Function Xdo(ByVal arguments As String) As String()
-        Dim info As New ProcessStartInfo("xdotool", arguments)
+        Dim info As New ProcessStartInfo("timeout", "30 xdotool " & arguments)
         info.UseShellExecute = False
         info.RedirectStandardOutput = True
         Using tool As Process = Process.Start(info)
