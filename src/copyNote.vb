@@ -30,7 +30,6 @@ Public Class copyNote
             Throw New DirectoryNotFoundException()
         End If
 
-        TreeViewNotes.Nodes(0).Tag = TreeViewNotes.Nodes(0).Text
         ' The root label is replaced with the notebook title only after the whole tree is built.
         TreeViewNotes.Nodes(0).Text = noteBookTitle
         TreeViewNotes.ExpandAll()

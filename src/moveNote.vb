@@ -44,9 +44,8 @@ Public Class moveNote
 
         End If
 
-        ' Runs before Text is replaced, so the root's Tag gets the folder name rather than the
-        ' title.
-        TreeViewNotes.Nodes(0).Tag = TreeViewNotes.Nodes(0).Text 'Name
+        ' The root keeps the notebook path in Tag, where a note moved to it goes; only its Text shows
+        ' the title.
         TreeViewNotes.Nodes(0).Text = noteBookTitle
         TreeViewNotes.ExpandAll()
 
