@@ -192,6 +192,14 @@ Public Class NoteTests
                  Assert.Equal("Note(s) successfully moved.", Messages.Last())
                  Assert.False(File.Exists(Path.Combine(book, "Away.anf")))
                  Assert.True(File.Exists(Path.Combine(other, "Away.anf")))
+                 ' And back into the notebook's top folder, the root of the dialog's tree.
+                 SelectFolder(other)
+                 SelectTile("Away")
+                 Click("Move Note", "Move", Sub(f) ChooseTreeFolder(f, book))
+                 Message()
+                 Main.MoveNoteToolStripMenuItem.PerformClick()
+                 Pump()
+                 Assert.True(File.Exists(Path.Combine(book, "Away.anf")))
 
                  SelectFolder(book)
                  SelectTile("Copy Of Plan")
