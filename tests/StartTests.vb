@@ -303,12 +303,16 @@ Public Class StartTests
         Dim before As String() = Xdo("search --name ""^Notes Manager$""")
         Using program As Process = Process.Start(info)
             Try
-                Xdo("windowfocus --sync " & Xdo("search --sync --name ^Activation$")(0) & " key Escape")
+                Dim activation As String = Xdo("search --sync --name ^Activation$")(0)
                 Dim main As String = Nothing
-                Do While main Is Nothing AndAlso Not program.HasExited
+                Dim until As DateTime = DateTime.Now.AddSeconds(60)
+                Do While main Is Nothing AndAlso Not program.HasExited AndAlso DateTime.Now < until
+                    ' Escape until the activation dialog has gone: a key sent before it is ready is lost.
+                    If Xdo("search --name ^Activation$").Contains(activation) Then Xdo("windowfocus --sync " & activation & " key Escape")
+                    Threading.Thread.Sleep(500)
                     main = Xdo("search --name ""^Notes Manager$""").Except(before).FirstOrDefault()
-                    Threading.Thread.Sleep(200)
                 Loop
+                Assert.NotNull(main)
                 Threading.Thread.Sleep(1000)
                 Xdo("windowfocus --sync " & main & " mousemove --window " & main & " 28 14 click 1")
                 Threading.Thread.Sleep(500)

@@ -9,6 +9,7 @@ Public Module UiHelper
     Public ReadOnly TestHome As String = MakeHome()
 
     Private uiThread As Thread
+    Private uiFailure As Exception
     Private marshal As Control
     ' Exceptions thrown while answering a dialog; OnUi rethrows them at the end of the test's action.
     Private ReadOnly Failures As New List(Of Exception)
@@ -32,15 +33,19 @@ Public Module UiHelper
             If uiThread Is Nothing Then
                 Dim ready As New ManualResetEvent(False)
                 uiThread = New Thread(Sub()
-                                          marshal = New Control()
-                                          marshal.CreateControl()
-                                          Dim h = marshal.Handle
-                                          AddHandler Application.ThreadException, Sub(s, e) Failures.Add(e.Exception)
-                                          answerTimer = New System.Windows.Forms.Timer()
-                                          answerTimer.Interval = 50
-                                          answerTimer.Start()
+                                          Try
+                                              marshal = New Control()
+                                              marshal.CreateControl()
+                                              Dim h = marshal.Handle
+                                              AddHandler Application.ThreadException, Sub(s, e) Failures.Add(e.Exception)
+                                              answerTimer = New System.Windows.Forms.Timer()
+                                              answerTimer.Interval = 50
+                                              answerTimer.Start()
+                                          Catch ex As Exception
+                                              uiFailure = ex
+                                          End Try
                                           ready.Set()
-                                          Application.Run()
+                                          If uiFailure Is Nothing Then Application.Run()
                                       End Sub)
                 uiThread.SetApartmentState(ApartmentState.STA)
                 uiThread.IsBackground = True
@@ -48,14 +53,41 @@ Public Module UiHelper
                 ready.WaitOne()
             End If
         End SyncLock
+        If uiFailure IsNot Nothing Then Throw New InvalidOperationException("The UI thread is not running", uiFailure)
         Dim failure As Exception = Nothing
-        marshal.Invoke(New MethodInvoker(Sub()
-                                             Try
-                                                 action()
-                                             Catch ex As Exception
-                                                 failure = ex
-                                             End Try
-                                         End Sub))
+        Dim done As New ManualResetEvent(False)
+        marshal.BeginInvoke(New MethodInvoker(Sub()
+                                                  Try
+                                                      action()
+                                                  Catch ex As Exception
+                                                      failure = ex
+                                                  Finally
+                                                      done.Set()
+                                                  End Try
+                                              End Sub))
+        If Not done.WaitOne(TimeSpan.FromMinutes(2)) Then
+            ' A dialog that nothing answers would block the run: close the open modal forms until
+            ' the action returns, and fail the test with their titles.
+            Dim titles As New List(Of String)
+            Dim tries As Integer = 0
+            Do
+                tries += 1
+                If tries > 30 Then
+                    uiFailure = New TimeoutException("The UI thread stopped answering")
+                    Throw uiFailure
+                End If
+                marshal.BeginInvoke(New MethodInvoker(Sub()
+                                                          For Each f As Form In Application.OpenForms.Cast(Of Form)().Where(Function(x) x.Modal).ToArray()
+                                                              titles.Add(f.Text)
+                                                              f.Close()
+                                                          Next
+                                                      End Sub))
+            Loop Until done.WaitOne(1000)
+            failure = New TimeoutException("Unanswered dialogs: " & String.Join(", ", titles))
+        End If
+        SyncLock answers
+            answers.Clear()
+        End SyncLock
         If failure Is Nothing AndAlso Failures.Count > 0 Then failure = Failures(0)
         Failures.Clear()
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
