@@ -401,15 +401,6 @@ Public Class NoteTests
         Return p
     End Function
 
-    Private Function FindNode(ByVal nodes As TreeNodeCollection, ByVal folder As String) As TreeNode
-        For Each n As TreeNode In nodes
-            If CStr(n.Tag) = folder Then Return n
-            Dim inner As TreeNode = FindNode(n.Nodes, folder)
-            If inner IsNot Nothing Then Return inner
-        Next
-        Return Nothing
-    End Function
-
     Private Sub SelectFolder(ByVal folder As String)
         Main.TreeViewNotes.SelectedNode = FindNode(Main.TreeViewNotes.Nodes, folder)
         Pump(50)

@@ -17,15 +17,6 @@ Public Class NotebookTests
         End Get
     End Property
 
-    Private Shared Function FindNode(ByVal nodes As TreeNodeCollection, ByVal tag As String) As TreeNode
-        For Each n As TreeNode In nodes
-            If CStr(n.Tag) = tag Then Return n
-            Dim inner As TreeNode = FindNode(n.Nodes, tag)
-            If inner IsNot Nothing Then Return inner
-        Next
-        Return Nothing
-    End Function
-
     ''' <summary>Selects the folder's node as a click does; the handlers read SelectedNode.</summary>
     Private Shared Function SelectFolder(ByVal folder As String) As TreeNode
         Dim n As TreeNode = FindNode(Tree.Nodes, folder)
@@ -91,10 +82,6 @@ Public Class NotebookTests
     Private Shared Function ChildTexts(ByVal n As TreeNode) As String()
         Return n.Nodes.Cast(Of TreeNode)().Select(Function(c) c.Text).ToArray()
     End Function
-
-    Private Shared Sub WriteNote(ByVal file As String, ByVal content As String, ByVal password As String)
-        IO.File.WriteAllText(file, If(password = "", content, Cipher.AESEncrypt(content, password)))
-    End Sub
 
     Private Shared Function ZipEntry(ByVal zip As String, ByVal name As String, ByVal password As String) As String
         Using z = Ionic.Zip.ZipFile.Read(zip), ms As New MemoryStream()

@@ -222,20 +222,6 @@ Public Class SearchImportTests
         End If
     End Sub
 
-    Private Function FindNode(ByVal nodes As TreeNodeCollection, ByVal folder As String) As TreeNode
-        For Each n As TreeNode In nodes
-            If CStr(n.Tag) = folder Then Return n
-            Dim inner As TreeNode = FindNode(n.Nodes, folder)
-            If inner IsNot Nothing Then Return inner
-        Next
-        Return Nothing
-    End Function
-
-    Private Sub WriteNote(ByVal file As String, ByVal content As String, ByVal password As String)
-        If password <> "" Then content = Cipher.AESEncrypt(content, password)
-        IO.File.WriteAllText(file, content)
-    End Sub
-
     ' The visible text of a stored .anf note.
     Private Function NoteText(ByVal file As String, ByVal password As String) As String
         Dim content As String = IO.File.ReadAllText(file)

@@ -223,6 +223,21 @@ Public Module UiHelper
         Return Path.Combine(location, title)
     End Function
 
+    ''' <summary>The tree node whose Tag is that folder's path, at any depth.</summary>
+    Public Function FindNode(ByVal nodes As TreeNodeCollection, ByVal folder As String) As TreeNode
+        For Each n As TreeNode In nodes
+            If CStr(n.Tag) = folder Then Return n
+            Dim inner As TreeNode = FindNode(n.Nodes, folder)
+            If inner IsNot Nothing Then Return inner
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>Writes a note file as the program stores it: encrypted with the password, if there is one.</summary>
+    Public Sub WriteNote(ByVal file As String, ByVal content As String, ByVal password As String)
+        IO.File.WriteAllText(file, If(password = "", content, Devv.Core.Crypto.Cipher.AESEncrypt(content, password)))
+    End Sub
+
     Public Function NewFolder(ByVal name As String) As String
         Dim p As String = Path.Combine(TestHome, name & "-" & Guid.NewGuid().ToString("N").Substring(0, 6))
         Directory.CreateDirectory(p)
