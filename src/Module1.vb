@@ -31,16 +31,17 @@ Module Module1
     Public noteBookFullPath As String
     Public subitemstyle As DevComponents.DotNetBar.ElementStyle
 
-    Public Sub loadNotebook(ByVal notebookFile As String)
+    Public Sub loadNotebook(ByVal notebookFile As String, Optional ByVal useRemembered As Boolean = True)
         Dim content As String
         Dim settings() As String
         Dim encKeyOld As String = ""
         Dim lastAccess As Microsoft.Win32.RegistryKey
         lastAccess = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\GarbeVo\NotesManager")
         encKeyOld = lastAccess.GetValue("lastAccess")
-        ' A stored password, decrypted here, replaces any password already in noteBookPassword;
-        ' with none stored, the current one is kept.
-        If encKeyOld <> "" Then
+        ' A stored password, decrypted here, replaces any password already in noteBookPassword when
+        ' a notebook is opened; a retry after the password box, or a caller that has just set the
+        ' password, keeps the current one.
+        If encKeyOld <> "" And useRemembered Then
             noteBookPassword = Devv.Core.Crypto.Cipher.AESDecrypt(encKeyOld, "notespassword")
         End If
 
@@ -64,7 +65,7 @@ Module Module1
                 'password required for notebook please enter
                 Exit Sub
             Else
-                loadNotebook(notebookFile)
+                loadNotebook(notebookFile, False)
                 Exit Sub
             End If
 
@@ -94,7 +95,7 @@ Module Module1
             Else
                 ' Each retry after a wrong password adds one nested call. The load ends only when
                 ' the title check passes or the password is left empty.
-                loadNotebook(notebookFile)
+                loadNotebook(notebookFile, False)
                 Exit Sub
             End If
         Else
@@ -981,6 +982,9 @@ Module Module1
             'cancel
             Exit Sub
         End If
+        If closeExistingNote() = False Then
+            Exit Sub
+        End If
 
         Dim newList As ctlNewList = New ctlNewList
         newList.Dock = DockStyle.Fill
@@ -1365,7 +1369,7 @@ Module Module1
             ' The password is adopted only after extraction succeeds, and loadNotebook then
             ' decrypts the restored book file with it.
             noteBookPassword = thisPassword
-            loadNotebook(noteBookFullPath)
+            loadNotebook(noteBookFullPath, False)
             createNoteBookTree()
             'clear tile area
             notesmanager.notesList.Nodes.Clear()
@@ -1586,14 +1590,15 @@ Module Module1
         'check for mailto:. If not found, then add it to beginning of email address.
         If LCase(Left(sMail, 7)) <> "mailto:" Then sMail = "mailto:" & sMail
 
-        If Subject <> "" Then sMail = sMail & "?subject=" & Subject
+        If Subject <> "" Then sMail = sMail & "?subject=" & Uri.EscapeDataString(Subject)
 
         'add body text
         If Body <> "" Then
             ' The body joins with ? when there is no subject and with & after one.
             sMail = sMail & IIf(Subject = "", "?", "&")
-            ' Only CRLF line breaks are encoded, each as %0D.
-            sMail = sMail & "body=" & Body.Replace(vbCrLf, "%0D")
+            ' Subject and body are percent-encoded, so "&", "#" or "%" in them stays text and a
+            ' line break becomes %0D%0A.
+            sMail = sMail & "body=" & Uri.EscapeDataString(Body)
 
         End If
 

@@ -93,9 +93,8 @@ Public Class importFiles
         If notetitle <> "" And notecontent <> "" Then
 
 
-            ' EndsWith here is case-sensitive, so a name ending in ".TXT" or ".Html" matches no
-            ' branch and nothing is saved.
-            If importPath.Text.EndsWith(".txt") Then
+            ' The extension is matched whatever its case, so ".TXT" or ".Html" are imported too.
+            If importPath.Text.ToLower.EndsWith(".txt") Then
                 TextControl1.Text = ""
 
 
@@ -107,7 +106,7 @@ Public Class importFiles
                 notecontent = ""
             End If
 
-            If importPath.Text.EndsWith(".rtf") Then
+            If importPath.Text.ToLower.EndsWith(".rtf") Then
                 TextControl1.Text = ""
 
                 TextControl1.Load(notecontent, StringStreamType.RichTextFormat)
@@ -118,7 +117,7 @@ Public Class importFiles
                 notecontent = ""
             End If
 
-            If importPath.Text.EndsWith(".htm") Or importPath.Text.EndsWith(".html") Then
+            If importPath.Text.ToLower.EndsWith(".htm") Or importPath.Text.ToLower.EndsWith(".html") Then
                 TextControl1.Text = ""
 
                 TextControl1.Load(notecontent, StringStreamType.HTMLFormat)

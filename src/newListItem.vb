@@ -114,6 +114,8 @@ Public Class newListItem
                     Else
                         values(i) = c.text
                     End If
+                ElseIf TypeOf c Is CheckBox Then ''check box: its state, not its empty label
+                    values(i) = c.checked
                 Else ''other
                     values(i) = c.text
                 End If

@@ -69,7 +69,7 @@ Public Class newNoteBook
         ' C:\Notes\Work.anb and C:\Notes\Work.
         noteBookFullPath = notebookPath & IO.Path.DirectorySeparatorChar & noteBookTitle & ".anb"
         notebookPath = notebookPath & IO.Path.DirectorySeparatorChar & noteBookTitle
-        loadNotebook(noteBookFullPath)
+        loadNotebook(noteBookFullPath, False)
         Me.Close()
 
     End Sub

@@ -370,6 +370,20 @@ Public Class ListTests
                  Assert.Equal({"cText:GridTextBoxXEditControl", "cNumber:GridIntegerInputEditControl", "cDecimal:GridDoubleInputEditControl", "cCheckbox:GridCheckBoxXEditControl", "cDate:GridDateTimePickerEditControl"}, Headers(ctl))
                  Assert.True(File.Exists(Path.Combine(folder, "Layout.anl")))
                  Assert.Equal("You must create at least 1 column for the list", Messages(Messages.Count - 4))
+                 ' A ticked check box of New List Entry is stored ticked.
+                 AddItem(ctl, "a", 1, 1.5, True, Nothing)
+                 Assert.Equal({"True"}, Cells(ctl.taskList, "cCheckbox"))
+                 Assert.Equal(True, View(ctl.taskList).Rows(0).Cells("cCheckbox").Value)
+                 ' New List closes and saves the open list, as New Note does.
+                 NewList("Next", Sub(f)
+                                     AddColumn(f, "Item", "Text")
+                                     FindButton(f, "Create List").PerformClick()
+                                 End Sub)
+                 Assert.Single(Main.ControlContainer.Controls.OfType(Of ctlNewList)())
+                 OpenTile("Layout")
+                 ctl = CType(Main.ControlContainer.Controls("ctlNewList"), ctlNewList)
+                 Assert.Equal({"True"}, Cells(ctl.taskList, "cCheckbox"))
+                 Assert.Contains("""a"",""1"",""1.50"",""True""", ExportCsv(Sub() Main.ExportCommaSeperatedcsvToolStripMenuItem.PerformClick()))
              End Sub)
     End Sub
 

@@ -324,11 +324,11 @@ Public Class NoteTests
                  StartApp()
                  Dim book As String = NewNotebook("Mail")
                  Dim ed As ctlNewDocument = NewNote(book, "Greeting")
-                 ed.TextControl1.SelectedText = "Hello" & vbLf & "there"
+                 ed.TextControl1.SelectedText = "Hello & more" & vbLf & "there"
                  ed.TextControl1.Select(0, 5)
                  Main.BoldToolStripMenuItem.PerformClick()
                  Main.EmailNoteToolStripMenuItem.PerformClick()
-                 Assert.True(WaitForOpened("mailto:?subject=Greeting&body=Hello%0Dthere"))
+                 Assert.True(WaitForOpened("mailto:?subject=Greeting&body=Hello%20%26%20more%0D%0Athere"))
                  Module1.closeExistingNote()
              End Sub)
     End Sub

@@ -226,27 +226,43 @@ Public Class NotebookTests
                      CloseBook()
                      ' Should the dialog come after all, it is cancelled and counted; a drain form uses up the answer otherwise.
                      Dim asked As Integer = 0
-                     Answer(Function(f) f.Visible AndAlso (f.Name = "frmNoteBookPassword" OrElse f.Text = "nb-drain"),
-                            Sub(f)
-                                If f.Name = "frmNoteBookPassword" Then
-                                    asked += 1
-                                    FindButton(f, "Cancel").PerformClick()
-                                Else
-                                    f.Close()
-                                End If
-                            End Sub)
+                     Dim cancelPrompt = Sub() Answer(Function(f) f.Visible AndAlso (f.Name = "frmNoteBookPassword" OrElse f.Text = "nb-drain"),
+                                                     Sub(f)
+                                                         If f.Name = "frmNoteBookPassword" Then
+                                                             asked += 1
+                                                             FindButton(f, "Cancel").PerformClick()
+                                                         Else
+                                                             f.Close()
+                                                         End If
+                                                     End Sub)
+                     Dim drain = Sub()
+                                     If Pending() = 0 Then Return
+                                     Using drainForm As New Form With {.Text = "nb-drain", .ShowInTaskbar = False}
+                                         drainForm.Show()
+                                         Dim until As DateTime = DateTime.Now.AddSeconds(5)
+                                         While Pending() > 0 AndAlso DateTime.Now < until
+                                             Pump(50)
+                                         End While
+                                     End Using
+                                 End Sub
+                     cancelPrompt()
                      OpenBook(nb & ".anb")
-                     If Pending() > 0 Then
-                         Using drain As New Form With {.Text = "nb-drain", .ShowInTaskbar = False}
-                             drain.Show()
-                             Dim until As DateTime = DateTime.Now.AddSeconds(5)
-                             While Pending() > 0 AndAlso DateTime.Now < until
-                                 Pump(50)
-                             End While
-                         End Using
-                     End If
+                     drain()
                      Assert.Equal(0, asked)
                      Assert.Equal("Remembered", Tree.Nodes(0).Text)
+                     ' Another notebook opens with the password it was made with, then with the one typed in.
+                     cancelPrompt()
+                     Dim other As String = NewNotebook("Other", "o2")
+                     drain()
+                     Assert.Equal(0, asked)
+                     Assert.Equal("Other", Tree.Nodes(0).Text)
+                     CloseBook()
+                     AnswerPassword("o2")
+                     cancelPrompt()
+                     OpenBook(other & ".anb")
+                     drain()
+                     Assert.Equal(0, asked)
+                     Assert.Equal("Other", Tree.Nodes(0).Text)
                  Finally
                      ForgetPassword()
                  End Try

@@ -103,7 +103,8 @@ Public Class SearchImportTests
                  Directory.CreateDirectory(target)
                  Global.DalraNia.createNoteBookTree()
                  Dim input As String = NewFolder("in")
-                 Dim rtfFile As String = Path.Combine(input, "letter.rtf")
+                 ' An extension in capitals is matched too.
+                 Dim rtfFile As String = Path.Combine(input, "letter.RTF")
                  File.WriteAllText(rtfFile, Rtf)
                  Dim htmlFile As String = Path.Combine(input, "letter.html")
                  File.WriteAllText(htmlFile, "<html><head><title>T</title></head><body><p>Dear <b>Okapi</b></p><p>Bye &amp; thanks</p></body></html>")
