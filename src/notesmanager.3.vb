@@ -80,6 +80,8 @@ Partial Public Class notesmanager
         ' values already assigned stay.
         If FileIO.FileSystem.FileExists(appDataPath & IO.Path.DirectorySeparatorChar & "ui_layout.cfg") Then
             Dim ui_config As New StreamReader(appDataPath & IO.Path.DirectorySeparatorChar & "ui_layout.cfg")
+            ' Mono centres the window after Load (StartPosition) unless told the position is set here.
+            Me.StartPosition = FormStartPosition.Manual
             Try
                 Me.Left = ui_config.ReadLine
                 Me.Top = ui_config.ReadLine

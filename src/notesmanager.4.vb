@@ -512,14 +512,18 @@ Partial Public Class notesmanager
 
     ''' <summary>
     ''' A stored Minimized state is turned into Normal first. Restoring to Minimized would raise
-    ''' SizeChanged, which saves and hides the window again straight away.
+    ''' SizeChanged, which saves and hides the window again straight away. Under Mono a window also
+    ''' reads as Minimized until the window manager has mapped it, so SizeChanged is left out until
+    ''' the window is back, and the bounds are set only once it is mapped.
     ''' </summary>
     Private Sub ShowNotesManagerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowNotesManagerToolStripMenuItem.Click
         If currentState = FormWindowState.Minimized Then
             currentState = FormWindowState.Normal
         End If
+        RemoveHandler SizeChanged, AddressOf notesmanager_SizeChanged
         WindowState = currentState
         Show()
+        waitForMapped()
         Focus()
         Update()
         ' The first show runs the deferred start-up work: settings, tile layout, default page and
@@ -542,8 +546,15 @@ Partial Public Class notesmanager
             End If
             loadDoc = False
         End If
+        AddHandler SizeChanged, AddressOf notesmanager_SizeChanged
 
+    End Sub
 
+    Private Sub waitForMapped()
+        Dim until As DateTime = Now.AddSeconds(5)
+        Do While WindowState = FormWindowState.Minimized And Now < until
+            Application.DoEvents()
+        Loop
     End Sub
 
     Private Sub ResetUserInterfaceToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ResetUserInterfaceToolStripMenuItem1.Click
@@ -589,8 +600,11 @@ Partial Public Class notesmanager
 
     Private Sub NotifyIcon1_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NotifyIcon1.MouseDoubleClick
 
+        ' As the tray menu's show handler: SizeChanged is left out until the window is back.
+        RemoveHandler SizeChanged, AddressOf notesmanager_SizeChanged
         Visible = True
         WindowState = FormWindowState.Normal
+        waitForMapped()
 
 
         ' Same one-time start-up as the tray menu's show handler, gated by the same loadDoc.
@@ -610,7 +624,7 @@ Partial Public Class notesmanager
             End If
             loadDoc = False
         End If
-
+        AddHandler SizeChanged, AddressOf notesmanager_SizeChanged
     End Sub
 
     ''' <summary>

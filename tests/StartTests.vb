@@ -246,20 +246,44 @@ Public Class StartTests
     End Sub
 
     ''' <summary>
-    ''' The tray's Show brings the hidden window back; the About boxes,
-    ''' the user guide handed to the desktop opener, and the welcome page.
+    ''' Minimising hides the window to the tray, and the tray's Show and a double-click on its icon
+    ''' bring it back at its bounds; the About boxes, the user guide handed to the desktop opener,
+    ''' and the welcome page.
     ''' </summary>
     <Fact>
     Public Sub TrayAndAboutMenus()
         OnUi(Sub()
                  StartApp()
-                 ' Minimising ends in hiding the window (SizeChanged); under Xvfb, with no window
-                 ' manager, a window cannot be minimised, so the test hides it as that handler does.
-                 Main.Visible = False
-                 Main.ShowNotesManagerToolStripMenuItem.PerformClick()
-                 Pump()
-                 Assert.True(Main.Visible)
-                 Assert.Equal(FormWindowState.Normal, Main.WindowState)
+                 ' icewm, a window manager with a tray, for this test alone, so that minimising really happens.
+                 Dim wm As Process = Process.Start(New ProcessStartInfo("icewm") With {.UseShellExecute = False})
+                 Try
+                     Pump(3000)
+                     Main.Bounds = New Rectangle(60, 50, 900, 650)
+                     Pump(500)
+                     Dim bounds As Rectangle = Main.Bounds
+                     For Each bringBack As Action In {Sub() Main.ShowNotesManagerToolStripMenuItem.PerformClick(),
+                                                      Sub() GetType(Global.DalraNia.notesmanager).GetMethod("NotifyIcon1_MouseDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Main, {Main.NotifyIcon1, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0)})}
+                         Main.WindowState = FormWindowState.Minimized
+                         Dim deadline As DateTime = DateTime.Now.AddSeconds(10)
+                         While Main.Visible AndAlso DateTime.Now < deadline
+                             Pump(100)
+                         End While
+                         Assert.False(Main.Visible)
+                         bringBack()
+                         Pump(2000)
+                         Assert.True(Main.Visible)
+                         Assert.Equal(FormWindowState.Normal, Main.WindowState)
+                         Assert.Equal(bounds, Main.Bounds)
+                     Next
+                 Finally
+                     wm.Kill()
+                     wm.WaitForExit()
+                     ' Mono takes the frame that icewm recorded off the window's position: the record goes too.
+                     For Each window In Xdo("search --name ""^Notes Manager$""")
+                         Process.Start("xprop", "-id " & window & " -remove _NET_FRAME_EXTENTS").WaitForExit()
+                     Next
+                     Pump()
+                 End Try
 
                  Main.AboutNotesManagerToolStripMenuItem1.PerformClick()
                  Pump()
@@ -281,6 +305,7 @@ Public Class StartTests
                      Pump(100)
                  End While
                  Assert.Contains(File.ReadAllLines(log), Function(l) Path.GetFullPath(l) = Path.GetFullPath(guide))
+                 Assert.True(File.Exists(guide))
 
                  For Each page In Main.ControlContainer.Controls.OfType(Of Global.DalraNia.ctlReadOnly)().ToList()
                      page.Dispose()
@@ -291,10 +316,28 @@ Public Class StartTests
     End Sub
 
     ' Exit ends the process (End), so it runs in the real program as a separate process, driven
-    ' with xdotool like a person: close the activation dialog, then File > Exit Application.
+    ' with xdotool like a person: close the activation dialog, then File > Exit Application. The
+    ' next start puts the window where the saved layout says.
     <Fact>
     Public Sub ExitSavesTheLayoutAndEndsTheProgram()
         Dim home As String = NewFolder("exit-home")
+        Dim exitThroughMenu = Sub(main As String)
+                                  Xdo("windowfocus --sync " & main & " mousemove --window " & main & " 28 14 click 1")
+                                  Threading.Thread.Sleep(500)
+                                  Xdo("key Up Return")
+                              End Sub
+        RunProgram(home, exitThroughMenu)
+        Dim cfg As String = Assert.Single(Directory.GetFiles(home, "ui_layout.cfg", SearchOption.AllDirectories))
+        Assert.Single(Directory.GetFiles(home, "ui_layout.dnb", SearchOption.AllDirectories))
+
+        ' Saved again at the second exit: where the window was put at the start.
+        File.WriteAllLines(cfg, {"60", "50", "900", "650"})
+        RunProgram(home, exitThroughMenu)
+        Assert.Equal({"60", "50"}, File.ReadAllLines(cfg).Take(2).ToArray())
+    End Sub
+
+    ''' <summary>Starts the program with that HOME, closes its activation dialog, then acts on its main window until it ends.</summary>
+    Private Sub RunProgram(ByVal home As String, ByVal act As Action(Of String))
         Dim info As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DalraNia.exe") & """")
         info.UseShellExecute = False
         info.EnvironmentVariables("HOME") = home
@@ -314,16 +357,12 @@ Public Class StartTests
                 Loop
                 Assert.NotNull(main)
                 Threading.Thread.Sleep(1000)
-                Xdo("windowfocus --sync " & main & " mousemove --window " & main & " 28 14 click 1")
-                Threading.Thread.Sleep(500)
-                Xdo("key Up Return")
+                act(main)
                 Assert.True(program.WaitForExit(20000))
             Finally
                 If Not program.HasExited Then program.Kill()
             End Try
         End Using
-        Assert.Single(Directory.GetFiles(home, "ui_layout.cfg", SearchOption.AllDirectories))
-        Assert.Single(Directory.GetFiles(home, "ui_layout.dnb", SearchOption.AllDirectories))
     End Sub
 
     Private Function Xdo(ByVal arguments As String) As String()
