@@ -274,10 +274,20 @@ Namespace TXTextControl
             ' writes (Mono's RichTextBox reads it as a new, empty paragraph, so each save and load
             ' would add an empty line).
             If Me.Text.EndsWith(vbLf) Then
+                removingLastLine = True
                 Me.Select(Me.Text.Length - 1, 1)
                 Me.SelectedText = ""
+                removingLastLine = False
                 Me.Select(0, 0)
             End If
+        End Sub
+
+        ' Mono raises SelectionChanged in the middle of that removal, where SelectionFont fails
+        ' (a note ending in an empty line could not be opened); the handlers see the end state.
+        Private removingLastLine As Boolean
+
+        Protected Overrides Sub OnSelectionChanged(ByVal e As EventArgs)
+            If Not removingLastLine Then MyBase.OnSelectionChanged(e)
         End Sub
 
         Public Overloads Sub Save(ByRef text As String, ByVal format As StringStreamType)

@@ -15,7 +15,8 @@ Public Class NoteTests
                  Dim ed As ctlNewDocument = NewNote(book, "Plan")
                  Assert.True(File.Exists(Path.Combine(book, "Plan.anf")))
                  Assert.Equal("Plan", ed.TextBox1.Text)
-                 ed.TextControl1.SelectedText = "Milk and eggs"
+                 ' It ends in an empty line, as a typed or imported text often does.
+                 ed.TextControl1.SelectedText = "Milk and eggs" & vbLf
                  ed.TextControl1.Select(0, 4)
                  Main.BoldToolStripMenuItem.PerformClick()
 
@@ -23,7 +24,7 @@ Public Class NoteTests
                  Assert.Contains("Milk", File.ReadAllText(Path.Combine(book, "Plan.anf")))
                  SelectFolder(book)
                  ed = OpenTile("Plan")
-                 Assert.Equal("Milk and eggs", ed.TextControl1.Text)
+                 Assert.Equal("Milk and eggs" & vbLf, ed.TextControl1.Text)
                  ed.TextControl1.Select(0, 4)
                  Assert.True(ed.TextControl1.SelectionFont.Bold)
                  ed.TextControl1.Select(5, 3)
