@@ -321,23 +321,18 @@ Public Class StartTests
     <Fact>
     Public Sub ExitSavesTheLayoutAndEndsTheProgram()
         Dim home As String = NewFolder("exit-home")
-        Dim exitThroughMenu = Sub(main As String)
-                                  Xdo("windowfocus --sync " & main & " mousemove --window " & main & " 28 14 click 1")
-                                  Threading.Thread.Sleep(500)
-                                  Xdo("key Up Return")
-                              End Sub
-        RunProgram(home, exitThroughMenu)
+        RunAndExit(home)
         Dim cfg As String = Assert.Single(Directory.GetFiles(home, "ui_layout.cfg", SearchOption.AllDirectories))
         Assert.Single(Directory.GetFiles(home, "ui_layout.dnb", SearchOption.AllDirectories))
 
         ' Saved again at the second exit: where the window was put at the start.
         File.WriteAllLines(cfg, {"60", "50", "900", "650"})
-        RunProgram(home, exitThroughMenu)
+        RunAndExit(home)
         Assert.Equal({"60", "50"}, File.ReadAllLines(cfg).Take(2).ToArray())
     End Sub
 
-    ''' <summary>Starts the program with that HOME, closes its activation dialog, then acts on its main window until it ends.</summary>
-    Private Sub RunProgram(ByVal home As String, ByVal act As Action(Of String))
+    ''' <summary>Starts the program with that HOME, closes its activation dialog, then ends it through File > Exit Application.</summary>
+    Private Sub RunAndExit(ByVal home As String)
         Dim info As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DalraNia.exe") & """")
         info.UseShellExecute = False
         info.EnvironmentVariables("HOME") = home
@@ -357,7 +352,9 @@ Public Class StartTests
                 Loop
                 Assert.NotNull(main)
                 Threading.Thread.Sleep(1000)
-                act(main)
+                Xdo("windowfocus --sync " & main & " mousemove --window " & main & " 28 14 click 1")
+                Threading.Thread.Sleep(500)
+                Xdo("key Up Return")
                 Assert.True(program.WaitForExit(20000))
             Finally
                 If Not program.HasExited Then program.Kill()
