@@ -188,9 +188,19 @@ Partial Public Class notesmanager
         OpenFileDialog1.Filter = "Note Books|*.anb"
         Dim dlgResult As DialogResult = OpenFileDialog1.ShowDialog()
         If dlgResult = Windows.Forms.DialogResult.OK Then
+            ' A cancelled password box loads nothing and leaves noteBookTitle empty; the open
+            ' notebook then keeps its own path, folder, password and title.
+            Dim openBook() As String = {noteBookFullPath, notebookPath, noteBookPassword, noteBookTitle}
             noteBookFullPath = OpenFileDialog1.FileName
             notebookPath = (noteBookFullPath).Substring(0, noteBookFullPath.LastIndexOf(".anb"))
+            noteBookTitle = ""
             loadNotebook(noteBookFullPath)
+            If noteBookTitle = "" Then
+                noteBookFullPath = openBook(0)
+                notebookPath = openBook(1)
+                noteBookPassword = openBook(2)
+                noteBookTitle = openBook(3)
+            End If
 
         End If
 

@@ -210,6 +210,19 @@ Public Class NotebookTests
                  Assert.Equal(0, Pending())
                  Assert.Equal(0, Tree.Nodes.Count)
                  Assert.Equal("", noteBookTitle)
+
+                 ' With another notebook open, Cancel (first time, or after a wrong password) leaves it open as it was.
+                 Dim other As String = NewNotebook("Open", "p2")
+                 Click("NoteBookPassword", "Cancel")
+                 OpenBook(nb & ".anb")
+                 AnswerPassword("wrong")
+                 Click("NoteBookPassword", "Cancel")
+                 OpenBook(nb & ".anb")
+                 Assert.Equal(0, Pending())
+                 Assert.Equal("Open", Tree.Nodes(0).Text)
+                 CloseBook()
+                 Assert.StartsWith("title{!}Locked{!}", Cipher.AESDecrypt(IO.File.ReadAllText(nb & ".anb"), "p1"))
+                 Assert.StartsWith("title{!}Open{!}", Cipher.AESDecrypt(IO.File.ReadAllText(other & ".anb"), "p2"))
              End Sub)
     End Sub
 
