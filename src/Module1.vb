@@ -369,7 +369,8 @@ Module Module1
 
                 If File.Exists(mydir & IO.Path.DirectorySeparatorChar & "notesfolder.ico") Then
                     'add the icon to the treeview as an imageindex on the imagelist object
-                    nimg = Image.FromFile(mydir & IO.Path.DirectorySeparatorChar & "notesfolder.ico")
+                    ' Read through memory, so the icon file stays free to be replaced or deleted.
+                    nimg = Image.FromStream(New MemoryStream(File.ReadAllBytes(mydir & IO.Path.DirectorySeparatorChar & "notesfolder.ico")))
                     ' The image key uses the folder name, not its path.
                     notesmanager.treeIcons.Images.Add("folder-" & NodeName, nimg)
                     Node.LastNode.SelectedImageKey = "folder-" & NodeName
@@ -1330,11 +1331,14 @@ Module Module1
 
     Public Sub restoreBackupFile(ByVal path As String, ByVal thisPassword As String)
         'create backup of the current book incase something goes wrong during restore 
+        Dim movedToOld As Boolean = False
         Try
             ' The current folder and book file are renamed with an _old suffix before extracting;
-            ' a failure of either move is ignored and the restore still goes ahead.
+            ' a failure of either move is ignored and the restore still goes ahead. A refused
+            ' restore moves them back only when both moves were made here.
             Directory.Move(notebookPath, notebookPath & "_old")
             File.Move(noteBookFullPath, noteBookFullPath & "_old")
+            movedToOld = True
         Catch
 
         End Try
@@ -1355,6 +1359,7 @@ Module Module1
                 If bookFileIsCorrect = False Then
                     zip.Dispose()
 
+                    putBackOldState(movedToOld)
                     MessageBox.Show("The selected backup file is not for the currently open notebook and cannot be restored here. Please consult userguide for manual recovery steps.")
                     Exit Sub
 
@@ -1386,8 +1391,25 @@ Module Module1
             restoreBackup.Close()
 
         Catch
+            putBackOldState(movedToOld)
             MessageBox.Show("Notebook restoration failed. Password may be incorrect.")
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' After a refused restore, moves the folder and book file renamed with _old back in place of
+    ''' whatever the extraction had written.
+    ''' </summary>
+    Private Sub putBackOldState(ByVal movedToOld As Boolean)
+        If movedToOld = False Then
+            Exit Sub
+        End If
+        If Directory.Exists(notebookPath) Then
+            Directory.Delete(notebookPath, True)
+        End If
+        File.Delete(noteBookFullPath)
+        Directory.Move(notebookPath & "_old", notebookPath)
+        File.Move(noteBookFullPath & "_old", noteBookFullPath)
     End Sub
 
     Public Function SimpleCrypt(ByVal Text As String) As String

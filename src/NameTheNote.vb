@@ -3,8 +3,10 @@ Public Class NameTheNote
     Private Sub btnYes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnYes.Click
         tempNoteTitle = Me.noteTitle.Text
         ' On a clash the dialog stays open and appends " (new)", so "Plan" becomes "Plan (new)",
-        ' which the next OK checks again.
+        ' which the next OK checks again; the shared title is cleared, so closing the box there
+        ' makes no note.
         If FileIO.FileSystem.FileExists(tempNotePath & IO.Path.DirectorySeparatorChar & tempNoteTitle & tempNoteType) Then
+            tempNoteTitle = ""
             MsgBox("A note with this title already exists in the selected folder.")
             Me.noteTitle.Text = Me.noteTitle.Text & " (new)"
         Else

@@ -22,8 +22,14 @@ Public Class RenameFolder
         End If
 
 
-        ' The tree is rebuilt only after the move, so it shows the new name.
-        IO.Directory.Move(thisLocation, newPath)
+        ' The tree is rebuilt only after the move, so it shows the new name. A move that fails,
+        ' such as into a folder that is not there, is reported and the dialog stays open.
+        Try
+            IO.Directory.Move(thisLocation, newPath)
+        Catch ex As Exception
+            MessageBox.Show("The folder could not be renamed: " & ex.Message)
+            Exit Sub
+        End Try
         createNoteBookTree()
         closeExistingNote(False)
 

@@ -68,7 +68,7 @@ Public Class copyNote
                 ' A folder can supply its own icon. Otherwise it uses the shared root image.
                 If File.Exists(chkDirPath & IO.Path.DirectorySeparatorChar & "notesfolder.ico") = True Then
 
-                    img = Drawing.Image.FromFile(chkDirPath & IO.Path.DirectorySeparatorChar & "notesfolder.ico")
+                    img = Drawing.Image.FromStream(New MemoryStream(File.ReadAllBytes(chkDirPath & IO.Path.DirectorySeparatorChar & "notesfolder.ico")))
 
                     treeIcons.Images.Add("folder-" & x, img)
                     Node.LastNode.SelectedImageKey = "folder-" & x

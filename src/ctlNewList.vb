@@ -287,8 +287,8 @@ Public Class ctlNewList
 	End Sub
 
 	''' <summary>
-	''' Every header and value is wrapped in double quotes. The trailing comma of each line is cut
-	''' off by Mid.
+	''' Every header and value is wrapped in double quotes, with embedded quotes doubled. The
+	''' trailing comma of each line is cut off by Mid.
 	''' </summary>
 	Sub exportCSV()
 		'Generate the CSV content
@@ -297,13 +297,13 @@ Public Class ctlNewList
 		For Each tempColumn As GridColumn In taskList.PrimaryGrid.Columns
 			Dim tempColumnName As String = tempColumn.HeaderText
 			Dim tempColumnValue As String = tempColumn.EditorType.Name
-			csvContent = csvContent & Chr(34) & tempColumnName & Chr(34) & ","
+			csvContent = csvContent & Chr(34) & Replace(tempColumnName, """", """""") & Chr(34) & ","
 			columnNumber = columnNumber + 1
 		Next
 		csvContent = Mid(csvContent, 1, csvContent.Length - 1) & vbCrLf
 		For Each tempRow As GridRow In taskList.PrimaryGrid.Rows
 			For i = 0 To columnNumber - 1
-				csvContent = csvContent & Chr(34) & tempRow.Cells(i).Value & Chr(34) & ","
+				csvContent = csvContent & Chr(34) & Replace(tempRow.Cells(i).Value, """", """""") & Chr(34) & ","
 			Next
 			csvContent = Mid(csvContent, 1, csvContent.Length - 1) & vbCrLf
 		Next
@@ -373,7 +373,7 @@ Public Class ctlNewList
 		If noteFile <> Me.TextBox1.Text Then
 			' Any path that reaches here sets saveable to True, so leaving the title box always
 			' ends in a save attempt.
-			If FileIO.FileSystem.FileExists(noteFilePath & IO.Path.DirectorySeparatorChar & Me.TextBox1.Text & ".ant") = True Then
+			If FileIO.FileSystem.FileExists(noteFilePath & IO.Path.DirectorySeparatorChar & SimpleCrypt(Me.TextBox1.Text) & ".anl") = True Then
 				MsgBox("A task list with this title already exists")
 				Me.TextBox1.Text = Me.TextBox1.Text & " (new)"
 				saveable = True
@@ -472,8 +472,8 @@ Public Class ctlNewList
 		Dim result As System.Windows.Forms.DialogResult = notesmanager.SaveFileDialog1.ShowDialog()
 
 		If result = Windows.Forms.DialogResult.OK Then
-			' This File.Copy overload throws if the chosen target already exists.
-			IO.File.Copy(filePath, notesmanager.SaveFileDialog1.FileName)
+			' The save dialog has already asked before replacing a file, so it is overwritten.
+			IO.File.Copy(filePath, notesmanager.SaveFileDialog1.FileName, True)
 		End If
 	End Sub
 

@@ -406,8 +406,8 @@ Public Class ctlNewTaskList
             Dim result As DialogResult = notesmanager.SaveFileDialog1.ShowDialog()
 
             If result = Windows.Forms.DialogResult.OK Then
-                ' File.Copy without the overwrite flag throws if the destination already exists.
-                System.IO.File.Copy(file, notesmanager.SaveFileDialog1.FileName)
+                ' The save dialog has already asked before replacing a file, so it is overwritten.
+                System.IO.File.Copy(file, notesmanager.SaveFileDialog1.FileName, True)
             End If
         End If
     End Sub
@@ -456,7 +456,7 @@ Public Class ctlNewTaskList
 
         htmlContent = htmlContent & "<tr><td><strong>State</strong></td><td><strong>Title</strong></td><td><strong>Priority</strong></td><td><strong>Start Date</strong></td><td><strong>Due Date</strong><td><strong>Progress (%)</strong></td></td>"
         For Each gr As DevComponents.DotNetBar.SuperGrid.GridRow In taskList.PrimaryGrid.Rows
-            If gr.Cells("State").Value = True Then
+            If gr.Cells("State").Value = True Or gr.Cells("State").Value = 1 Then
                 htmlContent = htmlContent & "<tr bgcolor='#eeffee'>"
             Else
                 htmlContent = htmlContent & "<tr>"

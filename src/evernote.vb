@@ -93,7 +93,7 @@ Public Class evernote
                 Node.LastNode.ImageIndex = 0
 
                 If File.Exists(MyDir & IO.Path.DirectorySeparatorChar & "notesfolder.ico") Then
-                    Dim objImage2 As Image = Image.FromFile(MyDir & IO.Path.DirectorySeparatorChar & "notesfolder.ico")
+                    Dim objImage2 As Image = Image.FromStream(New MemoryStream(File.ReadAllBytes(MyDir & IO.Path.DirectorySeparatorChar & "notesfolder.ico")))
                     treeIcons.Images.Add("folder-" & myFolder, objImage2)
                     Node.LastNode.SelectedImageKey = "folder-" & myFolder
                     Node.LastNode.StateImageKey = "folder-" & myFolder
@@ -144,6 +144,7 @@ Public Class evernote
         xmldoc.XmlResolver = Nothing
         xmlstream = New FileStream(evernotePath.Text, FileMode.Open, FileAccess.Read)
         xmldoc.Load(xmlstream)
+        xmlstream.Close()
 
         resultnodes = xmldoc.GetElementsByTagName("note")
 
@@ -183,11 +184,11 @@ Public Class evernote
         Dim xFileName As String = notepath & IO.Path.DirectorySeparatorChar & noteTitle & ".anf"
 
         If Not xFileName = "" Then
-            ' Only one prefix is tried, and the prefixed name is not checked again.
-            If FileIO.FileSystem.FileExists(xFileName) Then
+            ' The prefix is added again until the name is free.
+            While FileIO.FileSystem.FileExists(xFileName)
                 noteTitle = "Evernote - " & noteTitle
                 xFileName = notepath & IO.Path.DirectorySeparatorChar & noteTitle & ".anf"
-            End If
+            End While
         End If
         Dim xTXString As String = ""
         Dim saveSettings As New TXTextControl.SaveSettings

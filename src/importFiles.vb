@@ -174,7 +174,7 @@ Public Class importFiles
 
                 If IO.File.Exists(FullPath & IO.Path.DirectorySeparatorChar & "notesfolder.ico") Then
 
-                    Dim achk As Image = Image.FromFile(FullPath & IO.Path.DirectorySeparatorChar & "notesfolder.ico")
+                    Dim achk As Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(FullPath & IO.Path.DirectorySeparatorChar & "notesfolder.ico")))
 
                     treeIcons.Images.Add("folder-" & noteder, achk)
                     Node.LastNode.SelectedImageKey = "folder-" & noteder
@@ -206,15 +206,15 @@ Public Class importFiles
 
         If NoteFile <> "" Then
 
-            If FileIO.FileSystem.FileExists(NoteFile) = True Then
+            While FileIO.FileSystem.FileExists(NoteFile) = True
 
-                ' On a clash the name becomes "Import - notes.anf". That new name is not checked
-                ' again.
+                ' On a clash the name becomes "Import - notes.anf", then "Import - Import - notes.anf",
+                ' until the name is free.
                 noteTitle = "Import - " & noteTitle
 
                 NoteFile = notepath & IO.Path.DirectorySeparatorChar & noteTitle & ".anf"
 
-            End If
+            End While
         End If
 
         commandresult = ""

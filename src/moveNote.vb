@@ -83,7 +83,7 @@ Public Class moveNote
                 Node.LastNode.ImageIndex = 0
 
                 If IO.File.Exists(sub_dir & IO.Path.DirectorySeparatorChar & "notesfolder.ico") Then
-                    Dim myimagefolder As Image = Image.FromFile(sub_dir & IO.Path.DirectorySeparatorChar & "notesfolder.ico")
+                    Dim myimagefolder As Image = Image.FromStream(New IO.MemoryStream(IO.File.ReadAllBytes(sub_dir & IO.Path.DirectorySeparatorChar & "notesfolder.ico")))
                     treeIcons.Images.Add("folder-" & imgName, myimagefolder)
                     Node.LastNode.SelectedImageKey = "folder-" & imgName
                     Node.LastNode.StateImageKey = "folder-" & imgName

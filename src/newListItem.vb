@@ -104,7 +104,7 @@ Public Class newListItem
             ' Labels get no Tag, and a Nothing Tag compares equal to "", so only the input
             ' controls are collected here.
             If c.tag <> "" Then ''Only Control that have a tag relating it to the listbox
-                ReDim Preserve values(i + 1)
+                ReDim Preserve values(i)
 
                 ' The "|d" suffix marks a date picker; when its check box is cleared, the cell is
                 ' left empty instead of getting the shown date.

@@ -192,7 +192,8 @@ Partial Public Class notesmanager
             ' notebook then keeps its own path, folder, password and title.
             Dim openBook() As String = {noteBookFullPath, notebookPath, noteBookPassword, noteBookTitle}
             noteBookFullPath = OpenFileDialog1.FileName
-            notebookPath = (noteBookFullPath).Substring(0, noteBookFullPath.LastIndexOf(".anb"))
+            ' A typed name need not end in .anb; the folder is the book file's name without its extension.
+            notebookPath = IO.Path.ChangeExtension(noteBookFullPath, Nothing)
             noteBookTitle = ""
             loadNotebook(noteBookFullPath)
             If noteBookTitle = "" Then
@@ -347,7 +348,7 @@ Partial Public Class notesmanager
             Dim dlgResult As DialogResult = OpenFileDialog1.ShowDialog()
             If dlgResult = Windows.Forms.DialogResult.OK Then
                 noteBookFullPath = OpenFileDialog1.FileName
-                notebookPath = (noteBookFullPath).Substring(0, noteBookFullPath.LastIndexOf(".anb"))
+                notebookPath = IO.Path.ChangeExtension(noteBookFullPath, Nothing)
                 loadNotebook(noteBookFullPath)
                 ' Leaves before the "New Note Book..." check, which would otherwise look at the
                 ' selected node of the newly loaded tree.

@@ -138,6 +138,21 @@ Public Class ListTests
                  Assert.Equal(Color.LightGray, ctl.taskList.PrimaryGrid.Rows(0).CellStyles.Default.TextColor)
                  Assert.Equal("Title", ctl.taskList.PrimaryGrid.SortColumns(0).Name)
                  Assert.Equal(SortDirection.Descending, ctl.taskList.PrimaryGrid.SortColumns(0).SortDirection)
+
+                 ' An attachment copied out over a file that is there replaces it once the save dialog's question is answered.
+                 Dim source As String = Path.Combine(NewFolder("files"), "plan.txt")
+                 File.WriteAllText(source, "the plan")
+                 ChooseFile(source, "Open")
+                 Main.AttachFileToNoteToolStripMenuItem.PerformClick()
+                 Pump()
+                 Dim copy As String = Path.Combine(NewFolder("out"), "copy.txt")
+                 File.WriteAllText(copy, "old")
+                 ctl.attachedFiles.Items(0).Selected = True
+                 ChooseFile(copy, "Save")
+                 Message("OK")
+                 ctl.CopyFileToolStripMenuItem.PerformClick()
+                 Assert.Equal("the plan", File.ReadAllText(copy))
+                 Assert.Equal(0, Pending())
              End Sub)
     End Sub
 
@@ -384,6 +399,14 @@ Public Class ListTests
                  ctl = CType(Main.ControlContainer.Controls("ctlNewList"), ctlNewList)
                  Assert.Equal({"True"}, Cells(ctl.taskList, "cCheckbox"))
                  Assert.Contains("""a"",""1"",""1.50"",""True""", ExportCsv(Sub() Main.ExportCommaSeperatedcsvToolStripMenuItem.PerformClick()))
+                 ' Leaving the title box with another list's title gives " (new)", and the other list stays.
+                 ctl.TextBox1.Text = "Next"
+                 Message()
+                 GetType(Control).GetMethod("OnLostFocus", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(ctl.TextBox1, {EventArgs.Empty})
+                 Pump()
+                 Assert.Equal("Next (new)", ctl.TextBox1.Text)
+                 Assert.True(File.Exists(Path.Combine(folder, "Next.anl")))
+                 Assert.True(File.Exists(Path.Combine(folder, "Next (new).anl")))
              End Sub)
     End Sub
 

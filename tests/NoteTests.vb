@@ -51,6 +51,12 @@ Public Class NoteTests
                  Click("New Item", "Cancel", Sub(f) Field(f, "noteTitle").Text = "Never")
                  Main.NewNoteToolStripMenuItem.PerformClick()
                  Pump()
+                 ' Closing the box after the clash message makes no note either.
+                 Click("New Item", "OK", Sub(f) Field(f, "noteTitle").Text = "Plan")
+                 Message()
+                 Answer(Function(f) f.Text = "New Item" AndAlso f.Visible, Sub(f) f.Close())
+                 Main.NewNoteToolStripMenuItem.PerformClick()
+                 Pump()
                  Assert.Equal({"Plan (new).anf", "Plan.anf"}, Directory.GetFiles(book, "*.anf").Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f, StringComparer.Ordinal).ToArray())
                  Assert.Equal("Plan (new)", Editor().TextBox1.Text)
                  Assert.Equal(0, Pending())
@@ -454,17 +460,6 @@ Public Class NoteTests
     Private Sub ChooseTreeFolder(ByVal dialog As Form, ByVal folder As String)
         Dim tree As TreeView = CType(Field(dialog, "TreeViewNotes"), TreeView)
         tree.SelectedNode = FindNode(tree.Nodes, folder)
-    End Sub
-
-    ' Answers the next file dialog by typing the path into its File name box and pressing its button.
-    Private Sub ChooseFile(ByVal file As String, ByVal button As String)
-        Answer(Function(f) f.Visible AndAlso f.Modal AndAlso f.Controls.OfType(Of Label)().Any(Function(l) l.Text = "File name:") AndAlso FindButton(f, button) IsNot Nothing,
-               Sub(f)
-                   Dim label As Label = f.Controls.OfType(Of Label)().First(Function(l) l.Text = "File name:")
-                   Dim box As ComboBox = f.Controls.OfType(Of ComboBox)().OrderBy(Function(c) Math.Abs(c.Top - label.Top)).First()
-                   box.Text = file
-                   FindButton(f, button).PerformClick()
-               End Sub)
     End Sub
 
     ' True once the desktop opener stand-in has logged that argument.

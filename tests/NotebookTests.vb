@@ -223,6 +223,18 @@ Public Class NotebookTests
                  CloseBook()
                  Assert.StartsWith("title{!}Locked{!}", Cipher.AESDecrypt(IO.File.ReadAllText(nb & ".anb"), "p1"))
                  Assert.StartsWith("title{!}Open{!}", Cipher.AESDecrypt(IO.File.ReadAllText(other & ".anb"), "p2"))
+
+                 ' The tree's "Open Note Book..." node with a file that is not a notebook asks for a password and opens nothing.
+                 Dim plain As String = Path.Combine(NewFolder("plain"), "notes.txt")
+                 IO.File.WriteAllText(plain, "not a notebook")
+                 Tree.SelectedNode = Tree.Nodes.Add("Open Note Book...") ' the command node of the start's tree
+                 AnswerFileDialog(plain)
+                 Click("NoteBookPassword", "Cancel")
+                 GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tree, {EventArgs.Empty})
+                 Pump()
+                 Assert.Equal(0, Pending())
+                 Assert.Equal("", noteBookTitle)
+                 Tree.Nodes.Clear()
              End Sub)
     End Sub
 
@@ -399,6 +411,9 @@ Public Class NotebookTests
                  SelectFolder(first)
                  Click("Rename Folder", "Rename", Sub(f) Field(f, "newFoldername").Text = Path.GetFileName(second))
                  Message()
+                 ' A pasted separator names a folder that is not there: refused with a message, the dialog stays.
+                 Click("Rename Folder", "Rename", Sub(f) Field(f, "newFoldername").Text = "Gamma/Sub")
+                 Message()
                  Click("Rename Folder", "Rename", Sub(f) Field(f, "newFoldername").Text = "Gamma")
                  Main.RenameFolderToolStripMenuItem.PerformClick()
                  Pump(50)
@@ -423,11 +438,12 @@ Public Class NotebookTests
                  Assert.Null(FindNode(Tree.Nodes, g))
                  Assert.True(Directory.Exists(nb))
 
-                 Assert.Equal(5, Messages.Count)
+                 Assert.Equal(6, Messages.Count)
                  Assert.Contains("already exists", Messages(0))
                  Assert.Contains("already exists", Messages(1))
-                 Assert.Contains("cannot delete the main", Messages(2))
-                 Assert.Contains("Are you sure", Messages(3))
+                 Assert.Contains("could not be renamed", Messages(2))
+                 Assert.Contains("cannot delete the main", Messages(3))
+                 Assert.Contains("Are you sure", Messages(4))
              End Sub)
     End Sub
 
@@ -582,7 +598,11 @@ Public Class NotebookTests
                  Assert.Contains("Password may be incorrect", Messages(1))
                  Dim parent As String = Path.GetDirectoryName(nb)
                  Assert.False(Directory.Exists(Path.Combine(parent, "Other")))
-                 Assert.False(IO.File.Exists(Path.Combine(parent, "Mine.anb")))
+                 ' Both refusals put the notebook's folder and book file back.
+                 Assert.True(IO.File.Exists(Path.Combine(parent, "Mine.anb")))
+                 Assert.True(Directory.Exists(nb))
+                 Assert.False(Directory.Exists(nb & "_old"))
+                 Assert.False(IO.File.Exists(nb & ".anb_old"))
                  Assert.Equal("Mine", noteBookTitle)
              End Sub)
     End Sub

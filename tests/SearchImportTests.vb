@@ -117,6 +117,10 @@ Public Class SearchImportTests
                  Assert.StartsWith("{\rtf", File.ReadAllText(rtfNote))
                  ' The HTML file's name was taken, so its note gets "Import - " in front.
                  Assert.Equal("Dear Okapi" & vbLf & "Bye & thanks", NoteText(Path.Combine(target, "Import - letter.anf"), ""))
+                 ' A third import of the same name keeps both earlier notes.
+                 ImportFile(rtfFile, target)
+                 Assert.Equal("Dear Okapi" & vbLf & "Bye & thanks", NoteText(Path.Combine(target, "Import - letter.anf"), ""))
+                 Assert.Equal("Hidden Treasure here", NoteText(Path.Combine(target, "Import - Import - letter.anf"), ""))
 
                  ' No file, or no folder chosen: refused, nothing written.
                  Dim before As Integer = Directory.GetFiles(target).Length
@@ -147,14 +151,16 @@ Public Class SearchImportTests
                      "<!DOCTYPE en-export SYSTEM ""http://xml.evernote.com/pub/evernote-export3.dtd"">" & vbLf &
                      "<en-export><note><title>Groceries</title><content><![CDATA[<?xml version=""1.0""?><!DOCTYPE en-note SYSTEM ""http://xml.evernote.com/pub/enml2.dtd""><en-note><div>Buy <b>Quince</b> &amp; milk</div><div>Soon</div></en-note>]]></content></note>" &
                      "<note><title>Untouched</title></note>" &
-                     "<note><title>Groceries</title><content><![CDATA[<en-note>Second list</en-note>]]></content></note></en-export>")
+                     "<note><title>Groceries</title><content><![CDATA[<en-note>Second list</en-note>]]></content></note>" &
+                     "<note><title>Groceries</title><content><![CDATA[<en-note>Third list</en-note>]]></content></note></en-export>")
 
                  ImportEnex(enex, book)
 
-                 Assert.Equal({"Evernote - Groceries.anf", "Groceries.anf"}, Directory.GetFiles(book, "*.anf").Select(Function(p) Path.GetFileName(p)).OrderBy(Function(n) n, StringComparer.Ordinal).ToArray())
+                 Assert.Equal({"Evernote - Evernote - Groceries.anf", "Evernote - Groceries.anf", "Groceries.anf"}, Directory.GetFiles(book, "*.anf").Select(Function(p) Path.GetFileName(p)).OrderBy(Function(n) n, StringComparer.Ordinal).ToArray())
                  Assert.DoesNotContain("Quince", File.ReadAllText(Path.Combine(book, "Groceries.anf")))
                  Assert.Equal("Buy Quince & milk" & vbLf & "Soon", NoteText(Path.Combine(book, "Groceries.anf"), "pw"))
                  Assert.Equal("Second list", NoteText(Path.Combine(book, "Evernote - Groceries.anf"), "pw"))
+                 Assert.Equal("Third list", NoteText(Path.Combine(book, "Evernote - Evernote - Groceries.anf"), "pw"))
                  Assert.Equal("Evernote notes imported", Messages.Last())
              End Sub)
     End Sub

@@ -243,4 +243,15 @@ Public Module UiHelper
         Directory.CreateDirectory(p)
         Return p
     End Function
+
+    ''' <summary>Answers the next file dialog by typing the path into its File name box and pressing its button.</summary>
+    Public Sub ChooseFile(ByVal file As String, ByVal button As String)
+        Answer(Function(f) f.Visible AndAlso f.Modal AndAlso f.Controls.OfType(Of Label)().Any(Function(l) l.Text = "File name:") AndAlso FindButton(f, button) IsNot Nothing,
+               Sub(f)
+                   Dim label As Label = f.Controls.OfType(Of Label)().First(Function(l) l.Text = "File name:")
+                   Dim box As ComboBox = f.Controls.OfType(Of ComboBox)().OrderBy(Function(c) Math.Abs(c.Top - label.Top)).First()
+                   box.Text = file
+                   FindButton(f, button).PerformClick()
+               End Sub)
+    End Sub
 End Module
