@@ -26,24 +26,6 @@ Public Class NotebookTests
         Return n
     End Function
 
-    Private Shared Function FileNameBox(ByVal parent As Control) As ComboBox
-        For Each c As Control In parent.Controls
-            If TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown Then Return c
-            Dim inner As ComboBox = FileNameBox(c)
-            If inner IsNot Nothing Then Return inner
-        Next
-        Return Nothing
-    End Function
-
-    ''' <summary>Answers the next Open file dialog (Mono's own form) with this file.</summary>
-    Private Shared Sub AnswerFileDialog(ByVal file As String)
-        Answer(Function(f) f.Visible AndAlso f.GetType().Assembly Is GetType(Form).Assembly AndAlso FindButton(f, "Open") IsNot Nothing AndAlso FileNameBox(f) IsNot Nothing,
-               Sub(f)
-                   FileNameBox(f).Text = file
-                   FindButton(f, "Open").PerformClick()
-               End Sub)
-    End Sub
-
     Private Shared Sub AnswerPassword(ByVal password As String, Optional ByVal remember As Boolean = False)
         Answer(Function(f) f.Visible AndAlso f.Name = "frmNoteBookPassword",
                Sub(f)
@@ -55,7 +37,7 @@ Public Class NotebookTests
 
     ''' <summary>File > Open Note Book with the file dialog answered.</summary>
     Private Shared Sub OpenBook(ByVal bookFile As String)
-        AnswerFileDialog(bookFile)
+        ChooseFile(bookFile, "Open")
         Main.OpenNoteBookToolStripMenuItem.PerformClick()
         Pump()
     End Sub
@@ -228,7 +210,7 @@ Public Class NotebookTests
                  Dim plain As String = Path.Combine(NewFolder("plain"), "notes.txt")
                  IO.File.WriteAllText(plain, "not a notebook")
                  Tree.SelectedNode = Tree.Nodes.Add("Open Note Book...") ' the command node of the start's tree
-                 AnswerFileDialog(plain)
+                 ChooseFile(plain, "Open")
                  Click("NoteBookPassword", "Cancel")
                  GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Tree, {EventArgs.Empty})
                  Pump()
@@ -491,7 +473,7 @@ Public Class NotebookTests
                      End Using
                  End Using
                  SelectFolder(folder)
-                 AnswerFileDialog(custom)
+                 ChooseFile(custom, "Open")
                  Main.BrowseToolStripMenuItem.PerformClick()
                  Pump(50)
                  Assert.Equal(IO.File.ReadAllBytes(custom), IO.File.ReadAllBytes(ico))
