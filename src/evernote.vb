@@ -162,7 +162,7 @@ Public Class evernote
                 ' TextControl1 converts each note, and saveEverNote saves whatever it holds, so
                 ' the load must come right before the save.
                 TextControl1.Text = ""
-                TextControl1.Load(noteContents, CType(4, TXTextControl.StringStreamType))
+                TextControl1.Load(noteContents, TXTextControl.StringStreamType.HTMLFormat)
 
                 saveEverNote(noteTitle, location)
 
@@ -192,8 +192,8 @@ Public Class evernote
         End If
         Dim xTXString As String = ""
         Dim saveSettings As New TXTextControl.SaveSettings
-        saveSettings.ImageSaveMode = CType(1, TXTextControl.ImageSaveMode)
-        TextControl1.Save(xTXString, CType(8, TXTextControl.StringStreamType), saveSettings)
+        saveSettings.ImageSaveMode = TXTextControl.ImageSaveMode.MetafileBRD
+        TextControl1.Save(xTXString, TXTextControl.StringStreamType.RichTextFormat, saveSettings)
 
         ' With an empty password the note is written unencrypted.
         If Not noteBookPassword = "" Then

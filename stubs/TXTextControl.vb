@@ -7,8 +7,6 @@ Imports System.Text.RegularExpressions
 
 Namespace TXTextControl
 
-    ' evernote.vb loads with CType(4, ...) for HTML and saves with CType(8, ...), which must give
-    ' RTF, the format of .anf notes.
     Public Enum StringStreamType
         PlainText = 1
         HTMLFormat = 4
