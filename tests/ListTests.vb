@@ -2,7 +2,7 @@ Imports System.Drawing.Printing
 Imports System.Reflection
 Imports DevComponents.DotNetBar.SuperGrid
 
-''' <summary>Jobs 16-17: task lists (.ant) and lists (.anl), their dialogs, files, export and print.</summary>
+''' <summary>Task lists (.ant) and lists (.anl), their dialogs, files, export and print.</summary>
 Public Class ListTests
     Implements IDisposable
 

@@ -3,7 +3,7 @@ Imports System.Reflection
 Imports DevComponents.AdvTree
 Imports DalraNia
 
-''' <summary>Jobs 11-15: rich-text notes, editing, note operations, attachments, export, print, email, spell check.</summary>
+''' <summary>Rich-text notes, editing, note operations, attachments, export, print, email, spell check.</summary>
 Public Class NoteTests
 
     <Fact>

@@ -1,6 +1,6 @@
 Imports Devv.Core.Crypto
 
-''' <summary>Jobs 5-10: notebooks, passwords, folders, tiles, backup and restore.</summary>
+''' <summary>Notebooks, passwords, folders, tiles, backup and restore.</summary>
 Public Class NotebookTests
 
     ' ---- helpers ----
@@ -91,7 +91,7 @@ Public Class NotebookTests
         Pump(50)
     End Sub
 
-    ' ---- job 5: new notebook ----
+    ' ---- new notebook ----
 
     <Fact>
     Public Sub NewNotebookWritesEncryptedBookAndOpensIt()
@@ -144,7 +144,7 @@ Public Class NotebookTests
              End Sub)
     End Sub
 
-    ' ---- job 6: open notebook ----
+    ' ---- open notebook ----
 
     <Fact>
     Public Sub OpenShowsFoldersWithCountsAndSavedExpansion()
@@ -295,7 +295,7 @@ Public Class NotebookTests
              End Sub)
     End Sub
 
-    ' ---- job 7: close notebook, change password ----
+    ' ---- close notebook, change password ----
 
     <Fact>
     Public Sub CloseEmptiesTreeAndTilesAndDisablesMenus()
@@ -366,7 +366,7 @@ Public Class NotebookTests
              End Sub)
     End Sub
 
-    ' ---- job 8: folders ----
+    ' ---- folders ----
 
     <Fact>
     Public Sub FoldersAreCreatedRenamedAndDeletedWithRefusals()
@@ -481,7 +481,7 @@ Public Class NotebookTests
              End Sub)
     End Sub
 
-    ' ---- job 9: tiles ----
+    ' ---- tiles ----
 
     <Fact>
     Public Sub ClickingAFolderListsItsNotesAsTilesByKind()
@@ -514,7 +514,7 @@ Public Class NotebookTests
              End Sub)
     End Sub
 
-    ' ---- job 10: backup and restore ----
+    ' ---- backup and restore ----
 
     <Fact>
     Public Sub BackupRefusesEmptyPathAndZipsFolderAndBookWithPassword()

@@ -1,6 +1,6 @@
 Imports Devv.Core.Crypto
 
-''' <summary>Jobs 18-19: Search menu (selected folder, entire notebook) and File > Import (text/RTF/HTML, Evernote).</summary>
+''' <summary>Search menu (selected folder, entire notebook) and File > Import (text/RTF/HTML, Evernote).</summary>
 Public Class SearchImportTests
 
     Private Const Rtf As String = "{\rtf1\ansi{\fonttbl{\f0 Arial;}}\f0 Hidden \b Treasure\b0  here\par}"

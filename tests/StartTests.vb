@@ -1,7 +1,7 @@
 Imports System.Diagnostics
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-''' <summary>Jobs 1-4: the start, preferences, window layout, tray, help and exit.</summary>
+''' <summary>The start, preferences, window layout, tray, help and exit.</summary>
 Public Class StartTests
 
     Private Const SettingsKey As String = "Software\GarbeVo\NotesManager\Settings"
