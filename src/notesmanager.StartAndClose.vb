@@ -133,19 +133,16 @@ Partial Public Class notesmanager
 
         saveAllnotes()
 
-        ' Hiding the icon before disposing removes it from the tray right away instead of leaving
-        ' it there until the mouse passes over it. A cancelled close keeps both.
-        If quitNotOK = False Then
-            NotifyIcon1.Visible = False
-            NotifyIcon1.Dispose()
-            Preferences.Close()
-        End If
-
         ' When quitNotOK is False, End ends the process here, so the FormClosed handler never
-        ' runs.
+        ' runs. A cancelled close keeps the tray icon and Preferences.
         If quitNotOK = True Then
             e.Cancel = True
         Else
+            ' Hiding the icon before disposing removes it from the tray right away instead of
+            ' leaving it there until the mouse passes over it.
+            NotifyIcon1.Visible = False
+            NotifyIcon1.Dispose()
+            Preferences.Close()
             End
         End If
 
